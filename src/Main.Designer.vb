@@ -29,6 +29,7 @@ Partial Class Main
         Me.AyudaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AcercaDelProductoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AyudaEnLineaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LoNuevoDelProductoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainMenu1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -72,7 +73,7 @@ Partial Class Main
         '
         'AyudaToolStripMenuItem
         '
-        Me.AyudaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AyudaEnLineaToolStripMenuItem, Me.AcercaDelProductoToolStripMenuItem})
+        Me.AyudaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AyudaEnLineaToolStripMenuItem, Me.LoNuevoDelProductoToolStripMenuItem, Me.AcercaDelProductoToolStripMenuItem})
         Me.AyudaToolStripMenuItem.Name = "AyudaToolStripMenuItem"
         Me.AyudaToolStripMenuItem.Size = New System.Drawing.Size(53, 20)
         Me.AyudaToolStripMenuItem.Text = "Ayuda"
@@ -88,6 +89,12 @@ Partial Class Main
         Me.AyudaEnLineaToolStripMenuItem.Name = "AyudaEnLineaToolStripMenuItem"
         Me.AyudaEnLineaToolStripMenuItem.Size = New System.Drawing.Size(181, 22)
         Me.AyudaEnLineaToolStripMenuItem.Text = "Ayuda en Linea"
+        '
+        'LoNuevoDelProductoToolStripMenuItem
+        '
+        Me.LoNuevoDelProductoToolStripMenuItem.Name = "LoNuevoDelProductoToolStripMenuItem"
+        Me.LoNuevoDelProductoToolStripMenuItem.Size = New System.Drawing.Size(181, 22)
+        Me.LoNuevoDelProductoToolStripMenuItem.Text = "Lo Nuevo del Producto"
         '
         'Main
         '
@@ -119,4 +126,5 @@ Partial Class Main
     Friend WithEvents AyudaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AcercaDelProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AyudaEnLineaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoNuevoDelProductoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

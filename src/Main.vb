@@ -29,11 +29,11 @@ Public Class Main
         etiquet.Show()
 
     End Sub
-    Private Sub LoNuevoDelProductoToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
-        Web1.tlt1.Text = "http:\\www.etiquetas.example"
-        Web1.wbro1.Navigate("http:\\www.etiquetas.example\vistas\lonuevo\gisin3")
-        Web1.MdiParent = Me
-        Web1.Show()
+    Private Sub LoNuevoDelProductoToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles LoNuevoDelProductoToolStripMenuItem.Click
+        BrowserForm.AddressComboBox.Text = "http:\\www.etiquetas.example"
+        BrowserForm.wbro1.Navigate("http:\\www.etiquetas.example\vistas\lonuevo\gisin3")
+        BrowserForm.MdiParent = Me
+        BrowserForm.Show()
 
     End Sub
 
