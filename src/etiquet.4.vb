@@ -128,7 +128,7 @@ Partial Public Class etiquet
             ' The logo is looked for again for every label. When it exists it is drawn at 50×50
             ' and the barcode shifts right by 70.
             If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then
-                ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), leftPos + 10, topPos + (verticalOffset + 5), 50, 50)
+                ev.Graphics.DrawImage(Image.FromStream(File.OpenRead(RGlobaL & Empfolder & "Servicios\logo.jpg")), leftPos + 10, topPos + (verticalOffset + 5), 50, 50)
                 addW = 70
             End If
 
