@@ -64,10 +64,10 @@ Partial Public Class etiquet
                         ' of 12.00 and a total of 112.00.
                         precio = Math.Round(ItemsGrid.Item(2, linea).Value / Val("1." + Replace(Format(iva, "00.00"), ",", "")), MasterMod.dectot)
                         tot = Math.Round(precio * CDbl(Format(iva, "00.00")) / 100, MasterMod.dectot)
-                        PreU = Math.Round(ItemsGrid.Item(2, linea).Value, MasterMod.dectot)
+                        PreU = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), MasterMod.dectot)
                     Else
                         ' Here the grid price is net, so the VAT is added on top to get the total.
-                        precio = Math.Round(ItemsGrid.Item(2, linea).Value, MasterMod.dectot)
+                        precio = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), MasterMod.dectot)
                         tot = Math.Round(precio * CDbl(Format(iva, "00.00")) / 100, MasterMod.dectot)
                         PreU = Math.Round(precio + tot, MasterMod.dectot)
                     End If
@@ -78,7 +78,7 @@ Partial Public Class etiquet
                 End If
             Else
                 ' With VAT off, only the price is shown, and no total line follows.
-                precio = Math.Round(ItemsGrid.Item(2, linea).Value, MasterMod.dectot)
+                precio = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), MasterMod.dectot)
                 PreUni = txtprex.Text & " " & MasterMod.Mone & " " & Format(precio, "#,##0.00")
                 ivamt = ""
                 ImpUni = ""
