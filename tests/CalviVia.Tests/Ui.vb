@@ -1,5 +1,7 @@
+Imports System.Drawing.Printing
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
+Imports CalviVia.MasterMod
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -28,19 +30,24 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs body, answering each message box it shows with answer; returns their texts in order.
+    ''' Runs body, answering each message box it shows with answer and closing each print preview
+    ''' once its pages are drawn, copies of which go into pages. Returns the messages in order.
     ''' </summary>
-    Function Answering(ByVal answer As DialogResult, ByVal body As Action) As List(Of String)
+    Function Answering(ByVal answer As DialogResult, ByVal body As Action, Optional ByVal pages As List(Of Bitmap) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
-                                           texts.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                                           f.DialogResult = answer
-                                           Exit For
-                                       End If
-                                   Next
+                                   Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None)
+                                   Dim preview = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault
+                                   If box IsNot Nothing Then
+                                       texts.Add(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                                       box.DialogResult = answer
+                                   ElseIf preview IsNot Nothing Then
+                                       Dim infos As PreviewPageInfo() = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(preview.PrintPreviewControl)
+                                       If infos Is Nothing Then Return
+                                       pages.AddRange(From p In infos Select New Bitmap(p.Image))
+                                       preview.Close()
+                                   End If
                                End Sub
         timer.Start()
         Try
@@ -59,5 +66,46 @@ Module Ui
 
     Function Forms() As Global.CalviVia.My.MyProject.MyForms
         Return Global.CalviVia.My.MyProject.Forms
+    End Function
+
+    ''' <summary>
+    ''' Opens the label designer with the default settings on a new program folder, as the splash
+    ''' leaves them; with a format, that format is chosen and saved as the template.
+    ''' </summary>
+    Function Designer(Optional ByVal format As String = Nothing) As etiquet
+        RGlobaL = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & "\"
+        RLocaL = RGlobaL
+        CONF_LOCAL_Def()
+        Dim f = Forms.etiquet
+        f.Show()
+        Pump()
+        If format IsNot Nothing Then
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.cmbcombo.Text = format
+            Assert.Equal({"¡Configuración Almacenada Satisfactoriamente!"}, Answering(DialogResult.OK, AddressOf f.cmdsalvar.PerformClick))
+            f.TabControl1.SelectedTab = f.TabPage1
+        End If
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Types a product into the designer's fields and adds it to the list.
+    ''' </summary>
+    Sub Add(ByVal f As etiquet, ByVal code As String, ByVal price As String, ByVal quantity As String, Optional ByVal tax As String = "IVA1")
+        f.txtcode.Text = code
+        f.txtdescribe.Text = "Producto " & code
+        f.txtprecio.Text = price
+        f.txtcant.Text = quantity
+        f.cmbiva.Text = tax
+        f.Button1.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The pages that Vista Previa shows.
+    ''' </summary>
+    Function Preview(ByVal f As etiquet) As List(Of Bitmap)
+        Dim pages As New List(Of Bitmap)
+        Assert.Empty(Answering(DialogResult.OK, AddressOf f.ToolStripButton7.PerformClick, pages))
+        Return pages
     End Function
 End Module
