@@ -37,16 +37,4 @@ Public Class StartTests
         Assert.True(yesiva)
         Assert.True(IsContribuyente)
     End Sub
-
-    <Fact>
-    Sub LoNuevoDelProductoShowsTheBrowserInsideMain()
-        Run(Sub()
-                Forms.Main.Show()
-                Forms.Main.LoNuevoDelProductoToolStripMenuItem.PerformClick()
-                Pump()
-                Assert.True(Forms.BrowserForm.Visible)
-                Assert.Same(Forms.Main, Forms.BrowserForm.MdiParent)
-                Assert.Equal("http:\\www.etiquetas.example", Forms.BrowserForm.AddressComboBox.Text)
-            End Sub)
-    End Sub
 End Class

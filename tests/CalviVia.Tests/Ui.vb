@@ -69,13 +69,22 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Opens the label designer with the default settings on a new program folder, as the splash
-    ''' leaves them; with a format, that format is chosen and saved as the template.
+    ''' Points the program at a new folder holding Path\Data, with the default settings, as the
+    ''' splash leaves them.
     ''' </summary>
-    Function Designer(Optional ByVal format As String = Nothing) As etiquet
+    Sub NewProgramFolder()
         RGlobaL = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & "\"
         RLocaL = RGlobaL
+        IO.Directory.CreateDirectory(RGlobaL & "Path\Data")
         CONF_LOCAL_Def()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the label designer on a new program folder; with a format, that format is chosen and
+    ''' saved as the template.
+    ''' </summary>
+    Function Designer(Optional ByVal format As String = Nothing) As etiquet
+        NewProgramFolder()
         Dim f = Forms.etiquet
         f.Show()
         Pump()
