@@ -21,6 +21,11 @@ Module Ui
                                               body()
                                           Catch ex As Exception
                                               failure = ex
+                                          Finally
+                                              ' Under Mono, forms left to the finalizer fail there when the run ends.
+                                              For Each f In Application.OpenForms.Cast(Of Form).ToArray
+                                                  f.Dispose()
+                                              Next
                                           End Try
                                       End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
