@@ -87,9 +87,10 @@ End Sub
         End If
 
         sumar1()
-        ' When the loaded list is the reserve file, it is rewritten after every added item so the
-        ' file always matches the grid.
-        If lblreserva.Text = "Reserva.prc" Then LEtiquetasGuarda(RLocaL & "Reserva.prc")
+        ' When the loaded list is a reserve file, it is rewritten after every added item so the
+        ' file always matches the grid: the local one opened with the form, or the history one
+        ' chosen in ListBox1.
+        If lblreserva.Text = "Reserva.prc" Then LEtiquetasGuarda(If(ListBox1.SelectedItem Is Nothing, RLocaL, RGlobaL & Empfolder & "Servicios/cde/") & "Reserva.prc")
 
         txtcode.Text = ""
         txtdescribe.Text = ""

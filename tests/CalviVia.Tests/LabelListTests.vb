@@ -61,6 +61,14 @@ Public Class LabelListTests
                 f = Reopen(f)
                 Assert.Equal(list, Rows(f))
                 Assert.Equal("5", f.lbltotalA.Text)
+                ' The history folder's Reserva.prc, once chosen, is the one kept in step.
+                Dim history = RGlobaL.TrimEnd("\"c) & "/Path/Servicios/cde/Reserva.prc"
+                IO.File.WriteAllText(history, "C3" & vbTab & "CAFE" & vbTab & "30" & vbTab & "1" & vbTab & vbTab & "01/12/2026" & vbTab & "IVA1")
+                f = Reopen(f)
+                f.ListBox1.SelectedItem = "Reserva.prc"
+                Add(f, "D4", "40", "1")
+                Assert.Equal(2, IO.File.ReadAllLines(history).Length)
+                Assert.Equal(list, IO.File.ReadAllLines(RLocaL & "Reserva.prc").Select(Function(l) l.Replace(vbTab, "|")))
             End Sub)
     End Sub
 
