@@ -255,7 +255,7 @@ Public Class setup
     End Sub
     ''' <summary>
     ''' Any name not matched below falls through to Bs., RIF, IVA and VEB. For example, "REPUBLICA
-    ''' DOMINICANA" or an empty string both get those four values.
+    ''' BOLIVARIANA DE VENEZUELA" or an empty string both get those four values.
     ''' </summary>
     Sub cambio_Country(ByVal piasss As String)
         If piasss = "ARGENTINA" Then
@@ -292,7 +292,7 @@ Public Class setup
             Exit Sub
         ElseIf piasss = "ESTADOS UNIDOS" Then
             cmbmoneda.Text = "USD"
-            cmrifa.Text = "$"
+            cmrifa.Text = "ID"
             cmbniva.Text = "TAX"
             cmbsimbolo.Text = "USD"
             Exit Sub
@@ -313,6 +313,12 @@ Public Class setup
             cmrifa.Text = "R.F.C."
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "MXN"
+            Exit Sub
+        ElseIf piasss = "REPUBLICA DOMINICANA" Then
+            cmbmoneda.Text = "RD $"
+            cmrifa.Text = "RNC"
+            cmbniva.Text = "ITBIS"
+            cmbsimbolo.Text = "DOP"
             Exit Sub
         End If
         cmbmoneda.Text = "Bs."

@@ -54,7 +54,7 @@ Public Class SettingsTests
 
     <Theory>
     <InlineData("PERU", "S/.", "RUC", "IGV", "PEN")>
-    <InlineData("REPUBLICA DOMINICANA", "Bs.", "RIF", "IVA", "VEB")>
+    <InlineData("REPUBLICA DOMINICANA", "RD $", "RNC", "ITBIS", "DOP")>
     Sub ACountryFillsItsCurrencyIdTaxNameAndSymbol(ByVal country As String, ByVal currency As String, ByVal id As String, ByVal tax As String, ByVal symbol As String)
         Run(Sub()
                 Dim s = OpenSetup()
