@@ -57,7 +57,7 @@ Public Class Code128_CharacterSetB
     Public Function Generate(ByVal code As String, ByVal quietZone As Boolean) As Image
         Dim check As Integer = 104
         Dim widths As New StringBuilder(Patterns(104))
-        For i = 0 To code.Length - 1
+        For i = 0 To Len(code) - 1
             ' In set B a character's value is its ASCII code less 32.
             Dim value As Integer = AscW(code(i)) - 32
             check += value * (i + 1)

@@ -32,6 +32,10 @@ Partial Public Class etiquet
         ' Stops at the per-page limit or at the job total, whichever comes first. The counters
         ' live in fields, so the next PrintPage call resumes with the same row and copy.
         Do While ItemsActuales < maxItems And ItemsImpresos < maximoTotal
+            ' A row with no copies prints none, as the total counts none for it.
+            While Val(ItemsGrid.Item(3, linea).Value) < 1
+                linea += 1
+            End While
 
             ' Column 6 holds the VAT code. Any value other than the three codes gives a rate of 0.
             If ItemsGrid.Item(6, linea).Value = "IVA1" Then
@@ -62,7 +66,7 @@ Partial Public Class etiquet
                         ' The grid price includes VAT here, so it is divided by 1 + rate/100 to
                         ' get the net price. With a 12% rate, 112.00 gives a net of 100.00, a VAT
                         ' of 12.00 and a total of 112.00.
-                        precio = Math.Round(ItemsGrid.Item(2, linea).Value / Val("1." + Replace(Format(iva, "00.00"), ",", "")), MasterMod.dectot)
+                        precio = Math.Round(ItemsGrid.Item(2, linea).Value / (1 + CDbl(Format(iva, "00.00")) / 100), MasterMod.dectot)
                         tot = Math.Round(precio * CDbl(Format(iva, "00.00")) / 100, MasterMod.dectot)
                         PreU = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), MasterMod.dectot)
                     Else
@@ -114,7 +118,7 @@ Partial Public Class etiquet
                     If ComboBox1.Text = "Ean13" Then
                         ' EAN13 is used only for numeric codes of at least 13 characters. Any
                         ' other code is printed as Code128 instead.
-                        If Not (IsNumeric(ItemsGrid.Item(0, linea).Value)) Or (ItemsGrid.Item(0, linea).Value.ToString.Length < 13) Then
+                        If Not (IsNumeric(ItemsGrid.Item(0, linea).Value)) OrElse (ItemsGrid.Item(0, linea).Value.ToString.Length < 13) Then
 
                             Dim generator As Code128_CharacterSetB
                             generator = New Code128_CharacterSetB()

@@ -38,6 +38,10 @@ Partial Public Class etiquet
         ' ItemsActuales counts labels on this page and is reset per page. ItemsImpresos counts
         ' labels across the whole run.
         While ItemsActuales < maxItems And ItemsImpresos < maximoTotal
+            ' A row with no copies prints none, as the total counts none for it.
+            While Val(ItemsGrid.Item(3, linea).Value) < 1
+                linea += 1
+            End While
             ' Column 6 holds the tax class. Any value other than the three rates, including
             ' EXENTO, gives a rate of 0.
             If ItemsGrid.Item(6, linea).Value = "IVA1" Then
@@ -62,10 +66,9 @@ Partial Public Class etiquet
                     ' When yesiva is set, grid prices already include tax and are split into base
                     ' and tax. Otherwise the tax is added on top.
                     If yesiva = True Then
-                        ' The divisor is built as text. A rate of 16 formats as "16.00", giving
-                        ' "1.16.00", which Val reads as 1.16. A price of 116 then gives a base of
-                        ' 100.
-                        ImporteFinal = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / Val("1." & Replace(Format(IvaLinea, "00.00"), ",", "")), dectot)
+                        ' The divisor is 1 + rate/100. A rate of 16 gives 1.16, and a price of 116
+                        ' then gives a base of 100.
+                        ImporteFinal = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / (1 + CDbl(Format(IvaLinea, "00.00")) / 100), dectot)
                         ' Format returns a string here, which is converted back to a number for
                         ' the multiplication. A base of 100 at 16 gives a tax of 16.
                         IbisFinal = Math.Round((ImporteFinal * Format(IvaLinea, "00.00")) / 100, dectot)
@@ -92,9 +95,8 @@ Partial Public Class etiquet
                 vPosition += myFont.GetHeight(ev.Graphics)
             End If
             Dim BCapacity As Integer
-            ' BCapacity must be read before sizecodeW is overwritten on the next line. The side
-            ' inset is a tenth of the barcode width left by the previous label.
-            BCapacity = sizecodeW / 10
+            ' The side inset is a twelfth of the label, which is a tenth of the barcode width left.
+            BCapacity = _labelWidth / 12
             sizecodeW = _labelWidth - (BCapacity * 2)
             ' The barcode takes half the label height. The text that follows is pulled up by a few
             ' units to overlap its quiet zone.
@@ -107,7 +109,7 @@ Partial Public Class etiquet
                 ElseIf ComboBox1.Text = "Ean13" Then
                     ' EAN-13 is used only for numeric codes of at least 13 characters. Other codes
                     ' fall back to Code128 set B, so the print does not fail.
-                    If Not IsNumeric(ItemsGrid.Item(0, linea).Value) Or CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
+                    If Not IsNumeric(ItemsGrid.Item(0, linea).Value) OrElse CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
                         Dim x As New Code128_CharacterSetB
                         ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value, True), leftMargin + BCapacity, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
                         vPosition += sizecodeH - 10

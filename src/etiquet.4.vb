@@ -41,6 +41,10 @@ Partial Public Class etiquet
         ' The loop stops at the per-page limit or the overall total, whichever comes first. The
         ' counters are fields so they survive between page calls.
         While ((ItemsActuales < maxItems) And (ItemsImpresos < maximoTotal))
+            ' A row with no copies prints none, as the total counts none for it.
+            While Val(ItemsGrid.Item(3, linea).Value) < 1
+                linea += 1
+            End While
 
 
             ' The gray outline starts 5 units above topPos, so the first text line has a small
@@ -77,11 +81,9 @@ Partial Public Class etiquet
                 Else
                     If (yesiva) Then
                         ' Column 2 holds a tax-inclusive price, so this divides by 1 + rate to get
-                        ' the net price. Val always reads "." as the decimal point, and removing
-                        ' "," copes with comma cultures. For example, with a rate of 16, Format
-                        ' gives "16.00" or "16,00", Val reads 1.16, and a price of 116 gives 100
+                        ' the net price. For example, with a rate of 16 a price of 116 gives 100
                         ' net plus 16 tax.
-                        prpUnit = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / Val("1." & Replace(Format(iva, "00.00"), ",", "")), dectot)
+                        prpUnit = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / (1 + CDbl(Format(iva, "00.00")) / 100), dectot)
                         ivaunit = Math.Round((prpUnit * CDbl(Format(iva, "00.00"))) / 100, dectot)
                         prpVeri = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), dectot)
                     Else
@@ -150,8 +152,8 @@ Partial Public Class etiquet
                 ElseIf ComboBox1.Text = "Ean13" Then
 
                     ' A value that is not numeric or is shorter than 13 characters falls back to
-                    ' Code128 rather than EAN-13. Or evaluates both sides.
-                    If Not IsNumeric(ItemsGrid.Item(0, linea).Value) Or CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
+                    ' Code128 rather than EAN-13.
+                    If Not IsNumeric(ItemsGrid.Item(0, linea).Value) OrElse CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
                         Dim csysten As New Code128_CharacterSetB
 
                         ev.Graphics.DrawImage(csysten.Generate(ItemsGrid.Item(0, linea).Value, True), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
@@ -205,7 +207,7 @@ Partial Public Class etiquet
 
                 Dim rect10 As New System.Drawing.Rectangle(leftPos + addW, _
                                                            topPos + verticalOffset, _
-                                                           sizecodeW - addW, _
+                                                           sizecodeW, _
                                                            CType(newFont.GetHeight(ev.Graphics), Integer))
                 ev.Graphics.DrawString(items.ToString(), newFont, _
                                        System.Drawing.Brushes.Black, rect10, _

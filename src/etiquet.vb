@@ -71,6 +71,10 @@ Partial Public Class etiquet
 
         ' Either limit ends the loop: the page is full or the job is done.
         While ItemsActuales < maxItems And ItemsImpresos < maximoTotal
+            ' A row with no copies prints none, as the total counts none for it.
+            While Val(ItemsGrid.Item(3, linea).Value) < 1
+                linea += 1
+            End While
             Dim calculoiva As Double
             ' Any other tax code, EXENTO included, gets a rate of zero.
             If ItemsGrid.Item(6, linea).Value = "IVA1" Then
@@ -100,10 +104,9 @@ Partial Public Class etiquet
                     ' When yesiva is set, the grid price already includes tax and is split into
                     ' net and tax; otherwise tax is added on top.
                     If yesiva = True Then
-                        ' Format gives 12.00 or 12,00 depending on culture. With the comma removed
-                        ' and "1." prefixed, Val reads 1.12 either way, because it stops at a
-                        ' second dot. A price of 112 at 12% gives net 100, tax 12 and total 112.
-                        precioLINEA_NETO = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / Val("1." & Replace(Format(calculoiva, "00.00"), ",", "")), dectot)
+                        ' The price is divided by 1 + rate/100. A price of 112 at 12% gives net
+                        ' 100, tax 12 and total 112.
+                        precioLINEA_NETO = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value) / (1 + CDbl(Format(calculoiva, "00.00")) / 100), dectot)
                         precioLINEA_IVA = Math.Round(precioLINEA_NETO * CDbl(Format(calculoiva, "00.00")) / 100, dectot)
                         ' The total is the rounded grid price itself, so net plus tax can differ
                         ' from it by one rounding step.
@@ -138,7 +141,8 @@ Partial Public Class etiquet
             '--------------------------------------------------------------------------------------------------------------------
             'barras--------------------------------------------------------------------------------------------------------------
             Dim anchoQuiet As Integer
-            anchoQuiet = Math.Round(sizecodeW / 10)
+            ' A twelfth of the label on each side, which is a tenth of the barcode width left.
+            anchoQuiet = Math.Round(_labelWidth / 12)
 
             sizecodeW = _labelWidth - (anchoQuiet * 2)
             ' The barcode is half the label height, 40 for a label of 80, and the label width less
@@ -153,7 +157,7 @@ Partial Public Class etiquet
                 ElseIf ComboBox1.Text = "Ean13" Then
                     ' EAN-13 needs numeric data at least 13 characters long; shorter or
                     ' non-numeric codes print as Code128 instead.
-                    If Not (IsNumeric(ItemsGrid.Item(0, linea).Value)) Or CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
+                    If Not (IsNumeric(ItemsGrid.Item(0, linea).Value)) OrElse CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
                         Dim c As New Code128_CharacterSetB
                         ev.Graphics.DrawImage(c.Generate(ItemsGrid.Item(0, linea).Value, True), X + anchoQuiet, Y + offsetY, sizecodeW, sizecodeH)
                         ' After a Code128 image the next block moves up 10, against 2 for the
@@ -357,8 +361,7 @@ Partial Public Class etiquet
 
 
             ' Moves to the next grid row once its column 3 count is reached: a count of 3 prints
-            ' copies 0, 1 and 2. A zero or blank count never matches, so that row repeats until
-            ' maximoTotal ends the job.
+            ' copies 0, 1 and 2.
             If PorActual = Val(ItemsGrid.Item(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0

@@ -33,8 +33,12 @@ Public Class PrintTests
         f.AgregarClienteToolStripMenuItem.PerformClick()
         f.date1.Text = day
         Add(f, code, price, "1", tax)
+        Return Bytes(Preview(f)(0))
+    End Function
+
+    Private Shared Function Bytes(ByVal page As Bitmap) As Byte()
         Using ms As New IO.MemoryStream
-            Preview(f)(0).Save(ms, Imaging.ImageFormat.Bmp)
+            page.Save(ms, Imaging.ImageFormat.Bmp)
             Return ms.ToArray
         End Using
     End Function
@@ -53,9 +57,10 @@ Public Class PrintTests
                 f.Level1ComboBox.Text = "Precio"
                 f.chkiva.Checked = True
                 VatRate1 = 12 : VatRate2 = 8 : VatRate3 = 25
+                Dim day = "15/12/2026"
                 Dim page = Function(inclusive As Boolean, price As String, tax As String)
                                yesiva = inclusive
-                               Return Label(f, "A1", price, tax)
+                               Return Label(f, "A1", price, tax, day)
                            End Function
                 Dim net = page(False, "100", "IVA1")
                 Assert.Equal(net, page(True, "112", "IVA1"))
@@ -70,6 +75,12 @@ Public Class PrintTests
                 Dim untaxed = page(True, "100", "IVA1")
                 Assert.Equal(untaxed, page(False, "100", "EXENTO"))
                 Assert.NotEqual(untaxed, net)
+                ' A fractional rate keeps its fraction where the decimal separator is a point.
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                day = "12/15/2026"
+                f.chkiva.Checked = True
+                VatRate1 = 12.5
+                Assert.Equal(page(False, "100", "IVA1"), page(True, "112.5", "IVA1"))
             End Sub)
     End Sub
 
@@ -78,9 +89,6 @@ Public Class PrintTests
         Run(Sub()
                 Dim f = Designer(format)
                 Uncheck(f.chkfecha, f.chkdatos, f.Line1CheckBox, f.Line2CheckBox, f.Line3CheckBox)
-                ' The barcode's side inset follows the width of the one before: a first list sets it.
-                Add(f, "A1", "10", "5")
-                Preview(f)
                 Dim page = Function(kind As String, code As String)
                                f.ComboBox1.Text = kind
                                Return Label(f, code, "10", "IVA1")
@@ -104,6 +112,23 @@ Public Class PrintTests
                 Assert.NotEqual(october, page("25/10/2025"))
                 IntCountry = "CHILE"
                 Assert.NotEqual(page("25/10/2024"), page("11/10/2024"))
+            End Sub)
+    End Sub
+
+    <Theory, MemberData(NameOf(Layouts))>
+    Sub ARowWithNoCopiesPrintsNone(ByVal format As String)
+        Run(Sub()
+                Dim f = Designer(format)
+                Dim row = Function(code As String, quantity As String) code & vbTab & "PRODUCTO" & vbTab & "10" & vbTab & quantity & vbTab & vbTab & "01/12/2026" & vbTab & "IVA1" & vbCrLf
+                Dim history = RGlobaL & Empfolder & "Servicios\cde\"
+                IO.File.WriteAllText(history.Replace("\", "/") & "con.prc", row("Z9", "0") & row("A1", "2") & row("Y8", "") & row("B2", "3"))
+                IO.File.WriteAllText(history.Replace("\", "/") & "sin.prc", row("A1", "2") & row("B2", "3"))
+                f.mostrarFiles(history)
+                Dim pages = Function(list As String)
+                                f.ListBox1.SelectedItem = list
+                                Return Preview(f).Select(AddressOf Bytes).ToArray
+                            End Function
+                Assert.Equal(pages("sin.prc"), pages("con.prc"))
             End Sub)
     End Sub
 
