@@ -97,7 +97,7 @@ Partial Public Class etiquet
             Level3ComboBox.Text = linemaxre(11)
             txtprex.Text = linemaxre(12)
             ' The fallback here is "P.M.V.P", while the missing-file path sets "PMVP".
-            If txtprex.Text = Level3ComboBox.Text Then
+            If txtprex.Text = "" Then
                 txtprex.Text = "P.M.V.P"
             End If
             ' A non-numeric width or height keeps the current text instead of being replaced.
@@ -392,6 +392,7 @@ Partial Public Class etiquet
                 Call mostrarFiles(RGlobaL & Empfolder & "Servicios\cde\")
                 If ListBox1.Items.Count > 0 Then ListBox1.SetSelected(0, True)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

@@ -17,7 +17,7 @@ Module MasterMod
         Dim conf(15) As String
         Dim hhs As Short = FreeFile()
         Try
-            FileOpen(1, ruts, OpenMode.Input)
+            FileOpen(hhs, ruts, OpenMode.Input)
             While Not EOF(hhs)
                 ' The first character of each line is dropped, so a line "X12" is stored as "12".
                 ' The file's line order fixes which setting each value fills.
