@@ -9,6 +9,10 @@ Public Class LabelListTests
         Return (From r As DataGridViewRow In f.ItemsGrid.Rows Select String.Join("|", From c As DataGridViewCell In r.Cells Select c.Value)).ToArray
     End Function
 
+    Private Shared Function Written(ByVal file As String) As String()
+        Return (From l In IO.File.ReadAllLines(file) Select l.Replace(vbTab, "|")).ToArray
+    End Function
+
     Private Shared Sub Raise(ByVal f As etiquet, ByVal handler As String, ByVal e As EventArgs)
         GetType(etiquet).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, e})
     End Sub
@@ -57,18 +61,18 @@ Public Class LabelListTests
                 Add(f, "B2", "20", "3", "EXENTO")
                 Assert.Equal("5", f.lbltotalA.Text)
                 Dim list = {"A1|PRODUCTO A1|10,5|2||15/12/2026|IVA1", "B2|PRODUCTO B2|20|3||15/12/2026|EXENTO"}
-                Assert.Equal(list, IO.File.ReadAllLines(RLocaL & "Reserva.prc").Select(Function(l) l.Replace(vbTab, "|")))
+                Assert.Equal(list, Written(RLocaL & "Reserva.prc"))
                 f = Reopen(f)
                 Assert.Equal(list, Rows(f))
                 Assert.Equal("5", f.lbltotalA.Text)
                 ' The history folder's Reserva.prc, once chosen, is the one kept in step.
                 Dim history = RGlobaL.TrimEnd("\"c) & "/Path/Servicios/cde/Reserva.prc"
-                IO.File.WriteAllText(history, "C3" & vbTab & "CAFE" & vbTab & "30" & vbTab & "1" & vbTab & vbTab & "01/12/2026" & vbTab & "IVA1")
+                IO.File.WriteAllText(history, ListFile("C3|CAFE|30|1||01/12/2026|IVA1"))
                 f = Reopen(f)
                 f.ListBox1.SelectedItem = "Reserva.prc"
                 Add(f, "D4", "40", "1")
-                Assert.Equal(2, IO.File.ReadAllLines(history).Length)
-                Assert.Equal(list, IO.File.ReadAllLines(RLocaL & "Reserva.prc").Select(Function(l) l.Replace(vbTab, "|")))
+                Assert.Equal(2, Written(history).Length)
+                Assert.Equal(list, Written(RLocaL & "Reserva.prc"))
             End Sub)
     End Sub
 
@@ -85,7 +89,7 @@ Public Class LabelListTests
                 f.AgregarClienteToolStripMenuItem.PerformClick()
                 Assert.True(open(file))
                 Assert.Equal(saved, Rows(f))
-                IO.File.WriteAllText(RGlobaL & "old.prc", "C3" & vbTab & "CAFE" & vbTab & "30" & vbTab & "1" & vbTab & "R" & vbTab & "01/12/2026")
+                IO.File.WriteAllText(RGlobaL & "old.prc", ListFile("C3|CAFE|30|1|R|01/12/2026"))
                 For Each taxpayer In {True, False}
                     IsContribuyente = taxpayer
                     Assert.True(open(RGlobaL & "old.prc"))
@@ -100,8 +104,8 @@ Public Class LabelListTests
         Run(Sub()
                 Dim f = Designer()
                 Dim history = RGlobaL.TrimEnd("\"c) & "/Path/Servicios/cde/"
-                IO.File.WriteAllText(history & "lunes.prc", "A1" & vbTab & "LECHE" & vbTab & "10" & vbTab & "4" & vbTab & vbTab & "01/12/2026" & vbTab & "IVA1")
-                IO.File.WriteAllText(history & "martes.prc", "B2" & vbTab & "PAN" & vbTab & "5" & vbTab & "1" & vbTab & vbTab & "02/12/2026" & vbTab & "IVA1")
+                IO.File.WriteAllText(history & "lunes.prc", ListFile("A1|LECHE|10|4||01/12/2026|IVA1"))
+                IO.File.WriteAllText(history & "martes.prc", ListFile("B2|PAN|5|1||02/12/2026|IVA1"))
                 f = Reopen(f)
                 Assert.Equal({"lunes.prc", "martes.prc"}, f.ListBox1.Items.Cast(Of String).OrderBy(Function(n) n))
                 f.ListBox1.SelectedItem = "lunes.prc"

@@ -119,10 +119,10 @@ Public Class PrintTests
     Sub ARowWithNoCopiesPrintsNone(ByVal format As String)
         Run(Sub()
                 Dim f = Designer(format)
-                Dim row = Function(code As String, quantity As String) code & vbTab & "PRODUCTO" & vbTab & "10" & vbTab & quantity & vbTab & vbTab & "01/12/2026" & vbTab & "IVA1" & vbCrLf
-                Dim history = RGlobaL & Empfolder & "Servicios\cde\"
-                IO.File.WriteAllText(history.Replace("\", "/") & "con.prc", row("Z9", "0") & row("A1", "2") & row("Y8", "") & row("B2", "3"))
-                IO.File.WriteAllText(history.Replace("\", "/") & "sin.prc", row("A1", "2") & row("B2", "3"))
+                Dim row = Function(code As String, quantity As String) code & "|PRODUCTO|10|" & quantity & "||01/12/2026|IVA1"
+                Dim history = RGlobaL.TrimEnd("\"c) & "/Path/Servicios/cde/"
+                IO.File.WriteAllText(history & "con.prc", ListFile(row("Z9", "0"), row("A1", "2"), row("Y8", ""), row("B2", "3")))
+                IO.File.WriteAllText(history & "sin.prc", ListFile(row("A1", "2"), row("B2", "3")))
                 f.mostrarFiles(history)
                 Dim pages = Function(list As String)
                                 f.ListBox1.SelectedItem = list

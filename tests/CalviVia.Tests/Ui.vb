@@ -103,6 +103,14 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' The text of a label list file, from rows written as the tests write grid rows: cells
+    ''' between "|".
+    ''' </summary>
+    Function ListFile(ByVal ParamArray rows() As String) As String
+        Return String.Join(vbCrLf, rows).Replace("|", vbTab)
+    End Function
+
+    ''' <summary>
     ''' Types a product into the designer's fields and adds it to the list.
     ''' </summary>
     Sub Add(ByVal f As etiquet, ByVal code As String, ByVal price As String, ByVal quantity As String, Optional ByVal tax As String = "IVA1")
