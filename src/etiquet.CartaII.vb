@@ -11,7 +11,7 @@ Partial Public Class etiquet
     ''' maximoTotal is reached. Progress lives in fields so the next page continues from the same
     ''' grid row and copy.
     ''' </summary>
-    Private Sub PrintLabelPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
+    Private Sub PrintCartaIIPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         Dim vPosition As Integer
         Dim FStilo As FontStyle
         ' Layout origin for the first label on each page, in the printer's default units

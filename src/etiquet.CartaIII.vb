@@ -13,7 +13,7 @@ Partial Public Class etiquet
     ''' This handles one printed page and fills it with labels in a grid. It is called again for
     ''' each page while HasMorePages is True.
     ''' </summary>
-    Private Sub PrintPage2(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
+    Private Sub PrintCartaIIIPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
 
         ' These positions are in the page units of the print Graphics. They restart for every page
         ' because they are locals.

@@ -171,11 +171,11 @@ End Sub
                     If diagresult = DialogResult.OK Then
                         ' The handler is attached to a new PrintDocument each call and only after
                         ' OK, so a cancelled dialog prints nothing and handlers never pile up.
-                        AddHandler PrintDocument.PrintPage, AddressOf PrintPage
+                        AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIPage
                         PrintDocument.Print()
                     End If
                 Else
-                    AddHandler PrintDocument.PrintPage, AddressOf PrintPage
+                    AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIPage
                     PrintPreviewDlg.Document = PrintDocument
                     PrintPreviewDlg.ShowDialog()
                 End If
@@ -199,11 +199,11 @@ End Sub
                 If EF = True Then 'Determina Si se puede imprimir sin Vista Preliminar
                     Dim diagresult As DialogResult = PrintDialog.ShowDialog()
                     If diagresult = DialogResult.OK Then
-                        AddHandler PrintDocument.PrintPage, AddressOf PrintLabelPage
+                        AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIIPage
                         PrintDocument.Print()
                     End If
                 Else
-                    AddHandler PrintDocument.PrintPage, AddressOf PrintLabelPage
+                    AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIIPage
                     PrintPreviewDlg.Document = PrintDocument
                     PrintPreviewDlg.ShowDialog()
                 End If
@@ -228,11 +228,11 @@ End Sub
                 If EF = True Then 'Determina Si se puede imprimir sin Vista Preliminar
                     Dim diagresult As DialogResult = PrintDialog.ShowDialog()
                     If diagresult = DialogResult.OK Then
-                        AddHandler PrintDocument.PrintPage, AddressOf PrintPage2
+                        AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIIIPage
                         PrintDocument.Print()
                     End If
                 Else
-                    AddHandler PrintDocument.PrintPage, AddressOf PrintPage2
+                    AddHandler PrintDocument.PrintPage, AddressOf PrintCartaIIIPage
                     PrintPreviewDlg.Document = PrintDocument
                     PrintPreviewDlg.ShowDialog()
                 End If
@@ -261,11 +261,11 @@ End Sub
                 If EF = True Then 'Determina Si se puede imprimir sin Vista Preliminar
                     Dim diagresult As DialogResult = PrintDialog.ShowDialog()
                     If diagresult = DialogResult.OK Then
-                        AddHandler PrintDocument.PrintPage, AddressOf term1
+                        AddHandler PrintDocument.PrintPage, AddressOf PrintThermalRollPage
                         PrintDocument.Print()
                     End If
                 Else
-                    AddHandler PrintDocument.PrintPage, AddressOf term1
+                    AddHandler PrintDocument.PrintPage, AddressOf PrintThermalRollPage
                     PrintPreviewDlg.Document = PrintDocument
                     PrintPreviewDlg.ShowDialog()
                 End If

@@ -5,7 +5,7 @@ Partial Public Class etiquet
     ''' PrintPage handler. It draws labels for the grid rows, using the columns: 0 code, 1
     ''' description, 2 price, 3 copies, 4 reference, 5 date, 6 VAT code.
     ''' </summary>
-    Private Sub term1(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintThermalRollPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim iva As Double
 
         Dim xx As Integer = 0

@@ -5,7 +5,7 @@ Partial Public Class etiquet
 
 #Region "Variables Privadas"
     ''' <summary>
-    ''' Labels placed per page; the loop in PrintPage ends the page once this many are drawn.
+    ''' Labels placed per page; each layout's page handler ends the page once this many are drawn.
     ''' </summary>
     Private maxItems As Integer
     ''' <summary>
@@ -47,7 +47,7 @@ Partial Public Class etiquet
     ''' Fills one page with labels, three per row at X = 20, 300 and 580, rows 100 apart from Y =
     ''' 40. HasMorePages stays set until maximoTotal labels are out.
     ''' </summary>
-    Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
+    Private Sub PrintCartaIPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         Dim offsetY As Integer
         Dim fs As FontStyle
         Dim valLINEA1 As Short
