@@ -236,18 +236,18 @@ Partial Public Class etiquet
         End Try
     End Sub
 
-    Private Sub txtli1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level1ComboBox.SelectedIndexChanged
+    Private Sub Level1ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level1ComboBox.SelectedIndexChanged
         Label15.Text = Level1ComboBox.Text
     End Sub
 
-    Private Sub txtli2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level2ComboBox.SelectedIndexChanged
+    Private Sub Level2ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level2ComboBox.SelectedIndexChanged
         Label17.Text = Level2ComboBox.Text
     End Sub
 
-    Private Sub txtli3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level3ComboBox.SelectedIndexChanged
+    Private Sub Level3ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level3ComboBox.SelectedIndexChanged
         Label20.Text = Level3ComboBox.Text
     End Sub
-    Private Sub chkl1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line1CheckBox.CheckedChanged
+    Private Sub Line1CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line1CheckBox.CheckedChanged
         If Line1CheckBox.CheckState = CheckState.Unchecked Then
             Label15.Text = ""
         Else
@@ -255,7 +255,7 @@ Partial Public Class etiquet
         End If
     End Sub
 
-    Private Sub chkl2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line2CheckBox.CheckedChanged
+    Private Sub Line2CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line2CheckBox.CheckedChanged
         If Line2CheckBox.CheckState = CheckState.Unchecked Then
             Label17.Text = ""
         Else
@@ -263,7 +263,7 @@ Partial Public Class etiquet
         End If
     End Sub
 
-    Private Sub chkl3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line3CheckBox.CheckedChanged
+    Private Sub Line3CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Line3CheckBox.CheckedChanged
         If Line3CheckBox.CheckState = CheckState.Unchecked Then
             Label20.Text = ""
         Else
@@ -339,7 +339,7 @@ Partial Public Class etiquet
     ''' "." is turned into "," so the value is typed with a comma separator. Any other key outside
     ''' digits, Backspace and Enter is discarded by setting Chr(0).
     ''' </summary>
-    Private Sub txtw_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles WidthTextBox.KeyPress
+    Private Sub WidthTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles WidthTextBox.KeyPress
         If e.KeyChar = "." Then
             e.KeyChar = ","
         End If
@@ -350,7 +350,7 @@ Partial Public Class etiquet
         End Select
     End Sub
 
-    Private Sub txtH_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HeightTextBox.KeyPress
+    Private Sub HeightTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HeightTextBox.KeyPress
         If e.KeyChar = "." Then
             e.KeyChar = ","
         End If
@@ -365,7 +365,7 @@ Partial Public Class etiquet
     ''' Non-numeric text becomes 0 and anything over 10 becomes 10, then the value is rounded to 2
     ''' decimals. Examples: "12,5" gives 10, and "3,456" gives 3,46.
     ''' </summary>
-    Private Sub txth_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles HeightTextBox.LostFocus
+    Private Sub HeightTextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles HeightTextBox.LostFocus
         If Not IsNumeric(HeightTextBox.Text) Then HeightTextBox.Text = 0
         ' The comparison converts the text to Double.
         If HeightTextBox.Text > 10 Then HeightTextBox.Text = 10
@@ -373,7 +373,7 @@ Partial Public Class etiquet
         Call adjustetiquet()
     End Sub
 
-    Private Sub txtW_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WidthTextBox.LostFocus
+    Private Sub WidthTextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WidthTextBox.LostFocus
         If Not IsNumeric(WidthTextBox.Text) Then WidthTextBox.Text = 0
         If WidthTextBox.Text > 10 Then WidthTextBox.Text = 10
         WidthTextBox.Text = Math.Round(CDbl(WidthTextBox.Text), 2)
@@ -413,7 +413,7 @@ Partial Public Class etiquet
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        AgregarClienteToolStripMenuItem.PerformClick()
+        NuevoToolStripMenuItem.PerformClick()
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click

@@ -22,8 +22,8 @@ Partial Class Main
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Main))
         Me.MainMenu1 = New System.Windows.Forms.MenuStrip()
         Me.mnumisce = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuetiquetas22 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.NavegadorWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuetiquetas = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ConfigurarParametrosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.SalirDelProgramaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AyudaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -43,22 +43,22 @@ Partial Class Main
         '
         'mnumisce
         '
-        Me.mnumisce.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuetiquetas22, Me.NavegadorWebToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirDelProgramaToolStripMenuItem})
+        Me.mnumisce.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuetiquetas, Me.ConfigurarParametrosToolStripMenuItem, Me.ToolStripSeparator1, Me.SalirDelProgramaToolStripMenuItem})
         Me.mnumisce.Name = "mnumisce"
         Me.mnumisce.Size = New System.Drawing.Size(67, 20)
         Me.mnumisce.Text = "Etiquetas"
         '
-        'mnuetiquetas22
+        'mnuetiquetas
         '
-        Me.mnuetiquetas22.Name = "mnuetiquetas22"
-        Me.mnuetiquetas22.Size = New System.Drawing.Size(194, 22)
-        Me.mnuetiquetas22.Text = "Diseñador de Etiquetas"
+        Me.mnuetiquetas.Name = "mnuetiquetas"
+        Me.mnuetiquetas.Size = New System.Drawing.Size(194, 22)
+        Me.mnuetiquetas.Text = "Diseñador de Etiquetas"
         '
-        'NavegadorWebToolStripMenuItem
+        'ConfigurarParametrosToolStripMenuItem
         '
-        Me.NavegadorWebToolStripMenuItem.Name = "NavegadorWebToolStripMenuItem"
-        Me.NavegadorWebToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
-        Me.NavegadorWebToolStripMenuItem.Text = "Configurar Parametros"
+        Me.ConfigurarParametrosToolStripMenuItem.Name = "ConfigurarParametrosToolStripMenuItem"
+        Me.ConfigurarParametrosToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
+        Me.ConfigurarParametrosToolStripMenuItem.Text = "Configurar Parametros"
         '
         'ToolStripSeparator1
         '
@@ -119,8 +119,8 @@ Partial Class Main
     End Sub
     Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
     Public WithEvents mnumisce As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents mnuetiquetas22 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NavegadorWebToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuetiquetas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurarParametrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SalirDelProgramaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AyudaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -37,7 +37,7 @@ Public Class Main
 
     End Sub
 
-        Private Sub mnuetiquetas22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuetiquetas22.Click
+        Private Sub mnuetiquetas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuetiquetas.Click
             Try            'Esto es para que pueda visualizar el formulario dentro del formulario padre
                 etiquet.MdiParent = Me
                 'Aqui hace que llame al formulario
@@ -56,10 +56,7 @@ Public Class Main
             MsgBox("Versión Gratuita de Etiquetas" + vbCrLf + "Versión: 1.0.0 - 24NV15" + vbCrLf + "Desarrollado por: Sistemas DordaBex, C.A.", MsgBoxStyle.Information, "Sistemas DordaBex, C.A.")
         End Sub
 
-        ''' <summary>
-        ''' This item opens the setup form, which the menu labels "Configurar Parametros".
-        ''' </summary>
-        Private Sub NavegadorWebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavegadorWebToolStripMenuItem.Click
+        Private Sub ConfigurarParametrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurarParametrosToolStripMenuItem.Click
             Try            'Esto es para que pueda visualizar el formulario dentro del formulario
                 setup.MdiParent = Me
                 'Aqui hace que llame al formulario

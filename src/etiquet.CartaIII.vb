@@ -598,14 +598,14 @@ Partial Public Class etiquet
     ''' <summary>
     ''' Clearing the clipboard on focus keeps paste from putting text into the combo.
     ''' </summary>
-    Private Sub txtli1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level1ComboBox.GotFocus
+    Private Sub Level1ComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level1ComboBox.GotFocus
         My.Computer.Clipboard.Clear()
     End Sub
 
     ''' <summary>
     ''' Every key except Enter is cancelled, so the value can only come from the list.
     ''' </summary>
-    Private Sub txtli1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level1ComboBox.KeyPress
+    Private Sub Level1ComboBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level1ComboBox.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
                 Return
@@ -617,14 +617,14 @@ Partial Public Class etiquet
     ''' <summary>
     ''' Same rule as Level1ComboBox: the clipboard is cleared on focus.
     ''' </summary>
-    Private Sub txtli2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level2ComboBox.GotFocus
+    Private Sub Level2ComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level2ComboBox.GotFocus
         My.Computer.Clipboard.Clear()
     End Sub
 
     ''' <summary>
     ''' Only Enter passes. Every other typed character is dropped.
     ''' </summary>
-    Private Sub txtli2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level2ComboBox.KeyPress
+    Private Sub Level2ComboBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level2ComboBox.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
                 Return
@@ -636,14 +636,14 @@ Partial Public Class etiquet
     ''' <summary>
     ''' Same rule as Level1ComboBox: the clipboard is cleared on focus.
     ''' </summary>
-    Private Sub txtli3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level3ComboBox.GotFocus
+    Private Sub Level3ComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Level3ComboBox.GotFocus
         My.Computer.Clipboard.Clear()
     End Sub
 
     ''' <summary>
     ''' Only Enter passes. Every other typed character is dropped.
     ''' </summary>
-    Private Sub txtli3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level3ComboBox.KeyPress
+    Private Sub Level3ComboBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Level3ComboBox.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
                 Return
@@ -674,14 +674,14 @@ Partial Public Class etiquet
     ''' <summary>
     ''' The clipboard is cleared on focus so nothing can be pasted in.
     ''' </summary>
-    Private Sub comboBOX1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.GotFocus
+    Private Sub ComboBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.GotFocus
         My.Computer.Clipboard.Clear()
     End Sub
 
     ''' <summary>
     ''' Only Enter passes, so the barcode type comes from the list.
     ''' </summary>
-    Private Sub combobox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
+    Private Sub ComboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
                 Return

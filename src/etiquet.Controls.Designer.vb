@@ -3,7 +3,7 @@ Partial Class etiquet
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuevoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AbrirPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GuardarPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImprimirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

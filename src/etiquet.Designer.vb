@@ -10,7 +10,7 @@ Partial Class etiquet
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(etiquet))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AgregarClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NuevoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AbrirPedidoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GuardarPedidoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VistaPreviaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -148,17 +148,17 @@ Partial Class etiquet
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AgregarClienteToolStripMenuItem, Me.AbrirPedidoToolStripMenuItem, Me.GuardarPedidoToolStripMenuItem, Me.VistaPreviaToolStripMenuItem, Me.ImprimirToolStripMenuItem, Me.ToolStripSeparator1, Me.EliminarHistorialDeEtiquetasToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NuevoToolStripMenuItem, Me.AbrirPedidoToolStripMenuItem, Me.GuardarPedidoToolStripMenuItem, Me.VistaPreviaToolStripMenuItem, Me.ImprimirToolStripMenuItem, Me.ToolStripSeparator1, Me.EliminarHistorialDeEtiquetasToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         Me.ArchivoToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
         Me.ArchivoToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.ArchivoToolStripMenuItem.Text = "&Archivo"
         '
-        'AgregarClienteToolStripMenuItem
+        'NuevoToolStripMenuItem
         '
-        Me.AgregarClienteToolStripMenuItem.Name = "AgregarClienteToolStripMenuItem"
-        Me.AgregarClienteToolStripMenuItem.Size = New System.Drawing.Size(229, 22)
-        Me.AgregarClienteToolStripMenuItem.Text = "Nuevo"
+        Me.NuevoToolStripMenuItem.Name = "NuevoToolStripMenuItem"
+        Me.NuevoToolStripMenuItem.Size = New System.Drawing.Size(229, 22)
+        Me.NuevoToolStripMenuItem.Text = "Nuevo"
         '
         'AbrirPedidoToolStripMenuItem
         '

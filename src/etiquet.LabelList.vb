@@ -82,7 +82,7 @@ End Sub
         Else
             ' Column order is 0 code, 1 description, 2 price (text), 3 quantity (integer), 4
             ' reference, 5 date, 6 tax type. LEtiquetasGuarda, EtiquetasOpen, sumar1 and
-            ' db1_DoubleClick all index by these positions.
+            ' ItemsGrid_DoubleClick all index by these positions.
             ItemsGrid.Rows.Add(txtcode.Text.ToUpper, txtdescribe.Text.ToUpper, txtprecio.Text, CInt(txtcant.Text), txtref.Text, date1.Text, cmbiva.Text)
         End If
 
@@ -310,7 +310,7 @@ End Sub
         End Try
     End Sub
 
-    Private Sub AgregarClienteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgregarClienteToolStripMenuItem.Click
+    Private Sub NuevoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoToolStripMenuItem.Click
         lbldress.Text = Nothing
         ItemsGrid.Rows.Clear()
         txtcode.Focus()
@@ -378,12 +378,12 @@ End Sub
         End Try
     End Function
 
-    Private Sub db1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsGrid.Click
+    Private Sub ItemsGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsGrid.Click
         If ItemsGrid.Rows.Count < 1 Then Exit Sub
         slrow = ItemsGrid.CurrentRow.Index
     End Sub
 
-    Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemsGrid.KeyDown
+    Private Sub ItemsGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemsGrid.KeyDown
         If ItemsGrid.Rows.Count = 0 Then
             Exit Sub ' controla si el grid tiene visible alguna fila
         End If
@@ -393,7 +393,7 @@ End Sub
     ''' <summary>
     ''' The total is refreshed after a removal, except when the grid becomes empty.
     ''' </summary>
-    Private Sub db1_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles ItemsGrid.RowsRemoved
+    Private Sub ItemsGrid_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles ItemsGrid.RowsRemoved
         If ItemsGrid.Rows.Count = 0 Then
             Exit Sub ' controla si el grid tiene visible alguna fila
         End If
@@ -424,7 +424,7 @@ End Sub
     ''' Double-click moves the row back into the input fields for editing and removes it from the
     ''' grid. The row used is slrow, taken from the last Click or KeyDown on the grid.
     ''' </summary>
-    Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsGrid.DoubleClick
+    Private Sub ItemsGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsGrid.DoubleClick
         If ItemsGrid.RowCount = 0 Then
             Exit Sub ' controla si el grid tiene visible alguna fila
         Else

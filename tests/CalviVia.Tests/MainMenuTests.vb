@@ -12,8 +12,8 @@ Public Class MainMenuTests
                 NewProgramFolder()
                 Forms.Main.Show()
                 Forms.etiquet.ToolStripButton14.PerformClick()
-                Forms.Main.mnuetiquetas22.PerformClick()
-                Forms.Main.NavegadorWebToolStripMenuItem.PerformClick()
+                Forms.Main.mnuetiquetas.PerformClick()
+                Forms.Main.ConfigurarParametrosToolStripMenuItem.PerformClick()
                 For Each f As Form In {Forms.etiquet, Forms.setup}
                     Assert.True(f.Visible, f.Name)
                     Assert.Same(Forms.Main, f.MdiParent)

@@ -30,7 +30,7 @@ Public Class PrintTests
     ''' The first page of a one-label list, drawn with the form as it is set.
     ''' </summary>
     Private Shared Function Label(ByVal f As etiquet, ByVal code As String, ByVal price As String, ByVal tax As String, Optional ByVal day As String = "15/12/2026") As Byte()
-        f.AgregarClienteToolStripMenuItem.PerformClick()
+        f.NuevoToolStripMenuItem.PerformClick()
         f.date1.Text = day
         Add(f, code, price, "1", tax)
         Return Bytes(Preview(f)(0))

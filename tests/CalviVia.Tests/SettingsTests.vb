@@ -7,7 +7,7 @@ Public Class SettingsTests
     Private Shared Function OpenSetup() As setup
         NewProgramFolder()
         Forms.Main.Show()
-        Forms.Main.NavegadorWebToolStripMenuItem.PerformClick()
+        Forms.Main.ConfigurarParametrosToolStripMenuItem.PerformClick()
         Dim s = Forms.setup
         s.mnumodific.PerformClick()
         s.txtnameenpresa.Text = "Bodega El Sol"
