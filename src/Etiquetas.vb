@@ -17,10 +17,9 @@ Partial Public Class etiquet
     ''' </summary>
     Private Function GuardaNiConf(ByVal TUnombre As String) As Boolean
         Try
-            Dim fl1 As Integer = 1
-            ' fl1 and the literal 1 used below must stay the same number. Every method in this
-            ' form uses file number 1, so none may run while another holds it open.
-            FileOpen(fl1, RGlobaL & Empfolder & "Servicios\CDB" & TUnombre & ".dll", OpenMode.Output)
+            ' Every method in this form uses file number 1, so none may run while another holds it
+            ' open.
+            FileOpen(1, RGlobaL & Empfolder & "Servicios\CDB" & TUnombre & ".dll", OpenMode.Output)
             PrintLine(1, "p" & cmbcombo.Text)
             PrintLine(1, "p" & ComboBox1.Text)
             PrintLine(1, "p" & cmbpre.Text)
@@ -401,8 +400,7 @@ Partial Public Class etiquet
     ''' Only Enter gets through, so nothing can be typed into cmbiva. Enter moves focus to txtcant.
     ''' </summary>
     Private Sub cmbiva_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbiva.KeyPress
-        Dim KeyChar As Char = e.KeyChar
-        If KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(13) Then
 
         Else
             e.KeyChar = Chr(0)

@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 
 Public Class Main
-    Dim actuakli As Integer
     ''' <summary>
     ''' Closing from the exit menu item also passes through here, so every exit asks the same
     ''' question.

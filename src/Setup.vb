@@ -4,8 +4,6 @@
 ''' </summary>
 Public Class setup
 
-    Private eCuenta As Short
-
     Private Sub mnusalirf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnusalirf.Click
         Me.Close()
     End Sub

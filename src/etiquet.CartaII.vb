@@ -130,7 +130,7 @@ Partial Public Class etiquet
             Dim valorTexto As New StringBuilder()
             ' The three optional lines share one builder, which each branch clears before writing.
             If Line1CheckBox.CheckState = Windows.Forms.CheckState.Checked Then
-                Dim Preciomp As String = "" : Dim PreciomL As String = ""
+                Dim PreciomL As String = ""
                 If Level1ComboBox.Text = "Codigo" Then
                     valorTexto.Length = 0
                     valorTexto.Append(ItemsGrid.Item(0, linea).Value)
@@ -150,7 +150,7 @@ Partial Public Class etiquet
                     FStilo = FontStyle.Bold
                     ' PreciomL is local to this block. The "TOTAL A PAGAR" line is drawn only
                     ' under the line that chose Precio, and only when the tax option produced it.
-                    Preciomp = OpcIva : PreciomL = PrecioFinal2
+                    PreciomL = PrecioFinal2
                     print = 1
                 End If
                 ' Each line takes its size from its own spinner. Codes and prices are bold.
@@ -168,7 +168,7 @@ Partial Public Class etiquet
 
             End If
             If Line2CheckBox.CheckState = Windows.Forms.CheckState.Checked Then
-                Dim Preciomp As String = "" : Dim PreciomL As String = ""
+                Dim PreciomL As String = ""
                 If Level2ComboBox.Text = "Codigo" Then
                     valorTexto.Length = 0
                     valorTexto.Append(ItemsGrid.Item(0, linea).Value)
@@ -185,7 +185,7 @@ Partial Public Class etiquet
                     valorTexto.Length = 0
                     valorTexto.Append(PrecioFinal)
                     FStilo = FontStyle.Bold
-                    Preciomp = OpcIva : PreciomL = PrecioFinal2
+                    PreciomL = PrecioFinal2
                     print = 2
                 End If
                 myFont = New Font("Arial", Convert.ToSingle(Line2FontSizeUpDown.Value), FStilo)
@@ -202,7 +202,7 @@ Partial Public Class etiquet
 
             End If
             If Line3CheckBox.CheckState = Windows.Forms.CheckState.Checked Then
-                Dim Preciomp As String = "" : Dim PreciomL As String = ""
+                Dim PreciomL As String = ""
                 If Level3ComboBox.Text = "Codigo" Then
                     valorTexto.Length = 0
                     valorTexto.Append(ItemsGrid.Item(0, linea).Value)
@@ -219,7 +219,7 @@ Partial Public Class etiquet
                     valorTexto.Length = 0
                     valorTexto.Append(PrecioFinal)
                     FStilo = FontStyle.Bold
-                    Preciomp = OpcIva : PreciomL = PrecioFinal2
+                    PreciomL = PrecioFinal2
                     print = 3
                 End If
                 myFont = New Font("Arial", Convert.ToSingle(Line3FontSizeUpDown.Value), FStilo)
@@ -242,8 +242,7 @@ Partial Public Class etiquet
                 If ItemsGrid.Item(5, linea).Value <> "" Then
                     FechaEn = Microsoft.VisualBasic.Left(ItemsGrid.Item(5, linea).Value, 12)
                 Else
-                    Dim Fh As Date = Today
-                    FechaEn = Fh.Date
+                    FechaEn = Today.Date
                 End If
                 valorTexto.Length = 0
                 If IntCountry = "REPUBLICA BOLIVARIANA DE VENEZUELA" Then

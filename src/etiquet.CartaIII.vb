@@ -191,8 +191,7 @@ Partial Public Class etiquet
                     ' used, as text in the current culture.
                     fecha = Strings.Left(ItemsGrid.Item(5, linea).Value, 12)
                 Else
-                    Dim fecha0 As Date = Today
-                    fecha = fecha0.Date
+                    fecha = Today.Date
                 End If
 
 

@@ -144,7 +144,6 @@ End Sub
         PrintDialog.UseEXDialog = True
 
         Dim pkSize As Printing.PaperKind
-        pkSize = New Printing.PaperKind
         pkSize = Printing.PaperKind.Letter 'Tamaño de Papel
 
         If enombre = "Carta I 30 Etiq. Hoja (5 x 2.5 cm)" Then
@@ -157,7 +156,7 @@ End Sub
             PorActual = 0
             ' This is the index of the last grid row. For example, 4 rows give 3. The grid is
             ' never empty here because the caller exits on zero rows.
-            lineamaxima = Val(ItemsGrid.Rows.Count - 1)
+            lineamaxima = ItemsGrid.Rows.Count - 1
             linea = 0
             Try
                 PrintDocument.DefaultPageSettings.PaperSize.RawKind = pkSize
@@ -188,7 +187,7 @@ End Sub
             ItemsImpresos = 0
             ItemsActuales = 0
             PorActual = 0
-            lineamaxima = Val(ItemsGrid.Rows.Count - 1)
+            lineamaxima = ItemsGrid.Rows.Count - 1
             linea = 0
             Try
                 PrintDocument.DefaultPageSettings.PaperSize.RawKind = pkSize
@@ -217,7 +216,7 @@ End Sub
             ItemsImpresos = 0
             ItemsActuales = 0
             PorActual = 0
-            lineamaxima = Val(ItemsGrid.Rows.Count - 1)
+            lineamaxima = ItemsGrid.Rows.Count - 1
             linea = 0
             Try
                 PrintDocument.DefaultPageSettings.PaperSize.RawKind = pkSize
@@ -253,7 +252,7 @@ End Sub
                 ItemsImpresos = 0
                 ItemsActuales = 0
                 PorActual = 0
-                lineamaxima = Val(ItemsGrid.Rows.Count - 1)
+                lineamaxima = ItemsGrid.Rows.Count - 1
                 linea = 0
 
                 PrintDialog.Document = PrintDocument

@@ -18,7 +18,7 @@ Partial Public Class etiquet
         Dim centerFormat As New StringFormat(StringFormatFlags.NoClip)
         Dim format1 As New StringFormat(StringFormatFlags.NoClip)
         Dim ftr As New Font("Arial", 8, FontStyle.Regular)
-        Dim barras, stlinea1, stlinea2, stlinea3, ImpUni As String
+        Dim stlinea1, stlinea2, stlinea3, ImpUni As String
         pUni.Alignment = StringAlignment.Far
         centerFormat.Alignment = StringAlignment.Center
         format1.Alignment = StringAlignment.Near
@@ -52,7 +52,7 @@ Partial Public Class etiquet
                 End If
             End If
 
-            If chkiva.CheckState = CheckState.Checked = True Then
+            If chkiva.CheckState = CheckState.Checked Then
                 ' Exempt items show no VAT amount. Their grid price is printed as the total to
                 ' pay.
                 If (ItemsGrid.Item(6, linea).Value = "EXENTO") Then
@@ -143,7 +143,6 @@ Partial Public Class etiquet
             End If
             Dim cad As New System.Text.StringBuilder
             If Line1CheckBox.CheckState = CheckState.Checked Then
-                barras = ""
                 stlinea1 = ""
                 If (Level1ComboBox.Text = "Codigo") Then
                     cad.Length = 0
@@ -166,7 +165,6 @@ Partial Public Class etiquet
                                 cad.Length = 0
                                 cad.Append(PreUni)
                                 Estilo = FontStyle.Bold
-                                barras = ivamt
                                 stlinea1 = ImpUni
 
                                 ' Records which line holds the price, so the total can be printed
@@ -195,8 +193,6 @@ Partial Public Class etiquet
             End If
 
             If Line2CheckBox.CheckState = CheckState.Checked Then
-                Dim barras2 As String
-                barras2 = ""
                 stlinea2 = ""
                 If (Level2ComboBox.Text = "Codigo") Then
                     cad.Length = 0
@@ -217,7 +213,6 @@ Partial Public Class etiquet
                                 cad.Length = 0
                                 cad.Append(PreUni)
                                 Estilo = FontStyle.Bold
-                                barras2 = ivamt
                                 stlinea2 = ImpUni
                                 Lineimp = 2
                             End If
@@ -241,8 +236,6 @@ Partial Public Class etiquet
             End If
 
             If Line3CheckBox.CheckState = CheckState.Checked Then
-                Dim barras3 As String
-                barras3 = ""
                 stlinea3 = ""
                 If (Level3ComboBox.Text = "Codigo") Then
                     cad.Length = 0
@@ -263,7 +256,6 @@ Partial Public Class etiquet
                                 cad.Length = 0
                                 cad.Append(PreUni)
                                 Estilo = FontStyle.Bold
-                                barras3 = ivamt
                                 stlinea3 = ImpUni
                                 Lineimp = 3
                             End If
@@ -294,9 +286,7 @@ Partial Public Class etiquet
                 If ItemsGrid.Item(5, linea).Value <> "" Then
                     swFec = Microsoft.VisualBasic.Left(ItemsGrid.Item(5, linea).Value, 12)
                 Else
-                    Dim fecha As Date
-                    fecha = Today()
-                    swFec = fecha.Date
+                    swFec = Today.Date
                 End If
                 cad.Length = 0
                 If MasterMod.IntCountry = "REPUBLICA BOLIVARIANA DE VENEZUELA" Then
