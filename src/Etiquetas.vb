@@ -318,10 +318,10 @@ Partial Public Class etiquet
     ''' Creates the folder first so GetFiles does not throw. Only top-level *.prc files are removed.
     ''' An error stops the loop and leaves the remaining files in place.
     ''' </summary>
-    Private Sub eliminar_archivitos(ByVal dataChet As String)
+    Private Sub eliminar_archivitos(ByVal carpeta As String)
         Try
-            If My.Computer.FileSystem.DirectoryExists(dataChet) = False Then My.Computer.FileSystem.CreateDirectory(dataChet)
-            For Each sFile As String In My.Computer.FileSystem.GetFiles(dataChet, FileIO.SearchOption.SearchTopLevelOnly, "*.prc")
+            If My.Computer.FileSystem.DirectoryExists(carpeta) = False Then My.Computer.FileSystem.CreateDirectory(carpeta)
+            For Each sFile As String In My.Computer.FileSystem.GetFiles(carpeta, FileIO.SearchOption.SearchTopLevelOnly, "*.prc")
                 My.Computer.FileSystem.DeleteFile(sFile)
             Next sFile
         Catch ex As Exception
@@ -379,12 +379,12 @@ Partial Public Class etiquet
         Call adjustetiquet()
     End Sub
 
-    Private Sub deletefila(ByVal linea1 As String)
+    Private Sub deletefila(ByVal archivo As String)
         ' Deletes one history file, then rebuilds the list and selects its first entry so the grid
         ' can reload.
-        If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios/cde/" & linea1) Then
+        If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios/cde/" & archivo) Then
             Try
-                My.Computer.FileSystem.DeleteFile(RGlobaL & Empfolder & "Servicios/cde/" & linea1)
+                My.Computer.FileSystem.DeleteFile(RGlobaL & Empfolder & "Servicios/cde/" & archivo)
                 lblreserva.Text = ""
                 lbldress.Text = Nothing
                 ItemsGrid.Rows.Clear()

@@ -13,15 +13,15 @@ Module MasterMod
     Friend Function CONF_LOCAL_open() As Boolean
         Dim reader As Integer
         ' The parts are joined with no separator added, so RGlobaL must end in a backslash.
-        Dim ruts As String = RGlobaL & Empfolder & "Data\miconfi.ini"
+        Dim ruta As String = RGlobaL & Empfolder & "Data\miconfi.ini"
         Dim conf(15) As String
-        Dim hhs As Short = FreeFile()
+        Dim numeroArchivo As Short = FreeFile()
         Try
-            FileOpen(hhs, ruts, OpenMode.Input)
-            While Not EOF(hhs)
+            FileOpen(numeroArchivo, ruta, OpenMode.Input)
+            While Not EOF(numeroArchivo)
                 ' The first character of each line is dropped, so a line "X12" is stored as "12".
                 ' The file's line order fixes which setting each value fills.
-                conf(reader) = Mid(LineInput(hhs), 2)
+                conf(reader) = Mid(LineInput(numeroArchivo), 2)
                 ' A file with more than 16 lines pushes the index past the array, and the Catch
                 ' then returns False.
                 reader += 1
@@ -45,10 +45,10 @@ Module MasterMod
             ' A missing or empty line gives Val 0, which turns VAT off.
             If Val(conf(11)) > 0 Then yesiva = True Else yesiva = False
             reader = 0
-            FileClose(hhs)
+            FileClose(numeroArchivo)
             Return True
         Catch ex As Exception
-            FileClose(hhs)
+            FileClose(numeroArchivo)
             Return False
         End Try
     End Function
@@ -121,7 +121,7 @@ Module MasterMod
     ''' every country, and an unlisted country gets "." as its decimal separator.
     ''' </summary>
     Friend Sub CountryFormat()
-        Dim todaa = DateAndTime.Today.Date
+        Dim hoy = DateAndTime.Today.Date
 
         If IntCountry = "ARGENTINA" Then
             ' Val always parses with "." as the decimal separator, while CStr formats with the
@@ -131,26 +131,26 @@ Module MasterMod
                                                    "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
             ' The Date is turned into text in the regional short date format, so the third
             ' character is the separator after a two-digit day, as in "dd-MM-yyyy".
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = False
         ElseIf IntCountry = "CHILE" Then
             If CStr(Val("1500.15")) <> "1500,15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                    "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
             ' This branch is the reverse of the others: it warns when the separator is "/".
-            If Mid(todaa, 3, 1) = "/" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "/" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd-MM-yyyy) y esta en (dd/MM/yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = False
         ElseIf IntCountry = "ECUADOR" Then
             If CStr(Val("1500.15")) <> "1500,15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                    "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = False
         ElseIf IntCountry = "COLOMBIA" Then
             If CStr(Val("1500.15")) <> "1500,15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                    "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = False
         ElseIf IntCountry = "COSTA RICA" Then
@@ -160,25 +160,25 @@ Module MasterMod
         ElseIf IntCountry = "REPUBLICA BOLIVARIANA DE VENEZUELA" Then
             If CStr(Val("1500.15")) <> "1500,15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                    "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = False
         ElseIf IntCountry = "ESTADOS UNIDOS" Then
             If CStr(Val("1500.15")) <> "1500.15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                   "El Separador decimal debe ser (.) y el de miles (,)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = True
         ElseIf IntCountry = "MEXICO" Then
             If CStr(Val("1500.15")) <> "1500.15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                   "El Separador decimal debe ser (.) y el de miles (,)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = True
         ElseIf IntCountry = "PERU" Then
             If CStr(Val("1500.15")) <> "1500.15" Then MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & _
                                                   "El Separador decimal debe ser (.) y el de miles (,)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry & ")")
-            If Mid(todaa, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
+            If Mid(hoy, 3, 1) = "-" Then MsgBox("¡La configuración Regional de Fecha es incorrecta al Pais" & vbNewLine & _
                                                   "La fecha debeía estar en Formato (dd/MM/yyyy) y esta en (dd-MM-yyyy)", MsgBoxStyle.Critical, "Configuración Regional de Fecha")
             eDec = True
         Else

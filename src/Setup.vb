@@ -255,8 +255,8 @@ Public Class setup
     ''' Any name not matched below falls through to Bs., RIF, IVA and VEB. For example, "REPUBLICA
     ''' BOLIVARIANA DE VENEZUELA" or an empty string both get those four values.
     ''' </summary>
-    Sub cambio_Country(ByVal piasss As String)
-        If piasss = "ARGENTINA" Then
+    Sub cambio_Country(ByVal pais As String)
+        If pais = "ARGENTINA" Then
             cmbmoneda.Text = "$a"
             ' Text accepts values that are not in the Items list, such as "C.U.I.T.". Such a value
             ' is saved exactly as set.
@@ -264,55 +264,55 @@ Public Class setup
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "ARP"
             Exit Sub
-        ElseIf piasss = "CHILE" Then
+        ElseIf pais = "CHILE" Then
             cmbmoneda.Text = "$"
             cmrifa.Text = "NIF"
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "CLP"
             Exit Sub
-        ElseIf piasss = "COLOMBIA" Then
+        ElseIf pais = "COLOMBIA" Then
             cmbmoneda.Text = "$"
             cmrifa.Text = "NIT"
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "COP"
             Exit Sub
-        ElseIf piasss = "COSTA RICA" Then
+        ElseIf pais = "COSTA RICA" Then
             cmbmoneda.Text = "¢"
             cmrifa.Text = "CJ"
             cmbniva.Text = "IV"
             cmbsimbolo.Text = "CRC"
             Exit Sub
-        ElseIf piasss = "ECUADOR" Then
+        ElseIf pais = "ECUADOR" Then
             cmbmoneda.Text = "USD"
             cmrifa.Text = "RUC"
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "USD"
             Exit Sub
-        ElseIf piasss = "ESTADOS UNIDOS" Then
+        ElseIf pais = "ESTADOS UNIDOS" Then
             cmbmoneda.Text = "USD"
             cmrifa.Text = "ID"
             cmbniva.Text = "TAX"
             cmbsimbolo.Text = "USD"
             Exit Sub
-        ElseIf piasss = "PANAMA" Then
+        ElseIf pais = "PANAMA" Then
             cmbmoneda.Text = "B/."
             cmrifa.Text = "RUC"
             cmbniva.Text = "ITBMS"
             cmbsimbolo.Text = "PAB"
             Exit Sub
-        ElseIf piasss = "PERU" Then
+        ElseIf pais = "PERU" Then
             cmbmoneda.Text = "S/."
             cmrifa.Text = "RUC"
             cmbniva.Text = "IGV"
             cmbsimbolo.Text = "PEN"
             Exit Sub
-        ElseIf piasss = "MEXICO" Then
+        ElseIf pais = "MEXICO" Then
             cmbmoneda.Text = "$"
             cmrifa.Text = "R.F.C."
             cmbniva.Text = "IVA"
             cmbsimbolo.Text = "MXN"
             Exit Sub
-        ElseIf piasss = "REPUBLICA DOMINICANA" Then
+        ElseIf pais = "REPUBLICA DOMINICANA" Then
             cmbmoneda.Text = "RD $"
             cmrifa.Text = "RNC"
             cmbniva.Text = "ITBIS"

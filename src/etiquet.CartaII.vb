@@ -30,7 +30,7 @@ Partial Public Class etiquet
         csf.Alignment = StringAlignment.Center
         clf.Alignment = StringAlignment.Near
         Dim IvaLinea As Double
-        Dim print As Integer
+        Dim lineaPrecio As Integer
         Dim IbisFinal, ImporteFinal As Double
         Dim PrecioTotal As Double
         Dim OpcIva, PrecioFinal As String
@@ -94,28 +94,28 @@ Partial Public Class etiquet
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, myFont, Brushes.Black, r1, csf)
                 vPosition += myFont.GetHeight(ev.Graphics)
             End If
-            Dim BCapacity As Integer
+            Dim anchoQuiet As Integer
             ' The side inset is a twelfth of the label, which is a tenth of the barcode width left.
-            BCapacity = _labelWidth / 12
-            sizecodeW = _labelWidth - (BCapacity * 2)
+            anchoQuiet = _labelWidth / 12
+            sizecodeW = _labelWidth - (anchoQuiet * 2)
             ' The barcode takes half the label height. The text that follows is pulled up by a few
             ' units to overlap its quiet zone.
             sizecodeH = _labelHeight / 2
             If chkbarra.CheckState = Windows.Forms.CheckState.Checked Then
                 If ComboBox1.Text = "Code39" Then
                     Dim x As New Code39
-                    ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value), leftMargin + BCapacity, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
+                    ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value), leftMargin + anchoQuiet, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
                     vPosition += sizecodeH - 2
                 ElseIf ComboBox1.Text = "Ean13" Then
                     ' EAN-13 is used only for numeric codes of at least 13 characters. Other codes
                     ' fall back to Code128 set B, so the print does not fail.
                     If Not IsNumeric(ItemsGrid.Item(0, linea).Value) OrElse CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
                         Dim x As New Code128_CharacterSetB
-                        ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value, True), leftMargin + BCapacity, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
+                        ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value, True), leftMargin + anchoQuiet, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
                         vPosition += sizecodeH - 10
                     Else
                         Dim x As New EAN13
-                        ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value), leftMargin + BCapacity, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
+                        ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value), leftMargin + anchoQuiet, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
                         vPosition += sizecodeH - 2
                     End If
                 Else
@@ -123,7 +123,7 @@ Partial Public Class etiquet
                     ' the label.
                     ComboBox1.Text = "Code128"
                     Dim x As New Code128_CharacterSetB
-                    ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value, True), leftMargin + BCapacity, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
+                    ev.Graphics.DrawImage(x.Generate(ItemsGrid.Item(0, linea).Value, True), leftMargin + anchoQuiet, topMargin + vPosition, CInt(sizecodeW), CInt(sizecodeH))
                     vPosition += sizecodeH - 10
                 End If
             End If
@@ -151,14 +151,14 @@ Partial Public Class etiquet
                     ' PreciomL is local to this block. The "TOTAL A PAGAR" line is drawn only
                     ' under the line that chose Precio, and only when the tax option produced it.
                     PreciomL = PrecioFinal2
-                    print = 1
+                    lineaPrecio = 1
                 End If
                 ' Each line takes its size from its own spinner. Codes and prices are bold.
                 myFont = New Font("Arial", Convert.ToSingle(Line1FontSizeUpDown.Value), FStilo)
                 Dim r1 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(valorTexto.ToString, myFont, Brushes.Black, r1, csf)
                 vPosition += myFont.GetHeight(ev.Graphics)
-                If print = 1 Then
+                If lineaPrecio = 1 Then
                     If PreciomL.Length > 0 Then
                         Dim r2 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                         ev.Graphics.DrawString(PreciomL, myFont, Brushes.Black, r2, csf)
@@ -186,13 +186,13 @@ Partial Public Class etiquet
                     valorTexto.Append(PrecioFinal)
                     FStilo = FontStyle.Bold
                     PreciomL = PrecioFinal2
-                    print = 2
+                    lineaPrecio = 2
                 End If
                 myFont = New Font("Arial", Convert.ToSingle(Line2FontSizeUpDown.Value), FStilo)
                 Dim r1 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(valorTexto.ToString, myFont, Brushes.Black, r1, csf)
                 vPosition += myFont.GetHeight(ev.Graphics)
-                If print = 2 Then
+                If lineaPrecio = 2 Then
                     If PreciomL.Length > 0 Then
                         Dim r2 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                         ev.Graphics.DrawString(PreciomL, myFont, Brushes.Black, r2, csf)
@@ -220,13 +220,13 @@ Partial Public Class etiquet
                     valorTexto.Append(PrecioFinal)
                     FStilo = FontStyle.Bold
                     PreciomL = PrecioFinal2
-                    print = 3
+                    lineaPrecio = 3
                 End If
                 myFont = New Font("Arial", Convert.ToSingle(Line3FontSizeUpDown.Value), FStilo)
                 Dim r1 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(valorTexto.ToString, myFont, Brushes.Black, r1, csf)
                 vPosition += myFont.GetHeight(ev.Graphics)
-                If print = 3 Then
+                If lineaPrecio = 3 Then
                     If PreciomL.Length > 0 Then
                         Dim r2 As New Rectangle(leftMargin, topMargin + vPosition, _labelWidth - 10, myFont.GetHeight(ev.Graphics))
                         ev.Graphics.DrawString(PreciomL, myFont, Brushes.Black, r2, csf)

@@ -22,7 +22,7 @@ Partial Public Class etiquet
 
         Dim verticalOffset As Integer = 0
         Dim lineStyle As System.Drawing.FontStyle
-        Dim ca4 As Short
+        Dim lineaPrecio As Short
 
         Dim newFont As System.Drawing.Font
         Dim myRightFormat As New StringFormat()
@@ -51,7 +51,7 @@ Partial Public Class etiquet
             ' margin.
             ev.Graphics.DrawRectangle(System.Drawing.Pens.Gray, leftPos, topPos - 5, _labelWidth, _labelHeight)
 
-            Dim prP As String, total As String, svert As String
+            Dim prP As String, desglose As String, totalPagar As String
             Dim prpUnit As Double, ivaunit As Double, prpVeri As Double
 
             Dim iva As Double
@@ -71,13 +71,13 @@ Partial Public Class etiquet
                 ' An exempt product shows the grid price both as the price and as the amount to
                 ' pay, with no tax.
                 If ItemsGrid.Item(6, linea).Value = "EXENTO" Then
-                    total = "PRODUCTO EXENTO"
+                    desglose = "PRODUCTO EXENTO"
                     prpUnit = ItemsGrid.Item(2, linea).Value
                     ivaunit = 0
 
                     prP = txtprex.Text & " " & Mone & " " & Format(prpUnit, "#,##0.00")
 
-                    svert = "TOTAL A PAGAR " & Mone & " " & Format(prpUnit, "#,##0.00")
+                    totalPagar = "TOTAL A PAGAR " & Mone & " " & Format(prpUnit, "#,##0.00")
                 Else
                     If (yesiva) Then
                         ' Column 2 holds a tax-inclusive price, so this divides by 1 + rate to get
@@ -93,20 +93,20 @@ Partial Public Class etiquet
                         ivaunit = Math.Round((prpUnit * CDbl(Format(iva, "00.00"))) / 100, dectot)
                         prpVeri = Math.Round(prpUnit + ivaunit, dectot)
                     End If
-                    total = " " & IVAPAIS & " " & Format(iva, "0.00") & "% " & Mone & " " & ivaunit
+                    desglose = " " & IVAPAIS & " " & Format(iva, "0.00") & "% " & Mone & " " & ivaunit
 
                     prP = txtprex.Text & " " & Mone & " " & Format(prpUnit, "#,##0.00")
 
-                    svert = "TOTAL A PAGAR " & Mone & " " & Format(prpVeri, "#,##0.00")
+                    totalPagar = "TOTAL A PAGAR " & Mone & " " & Format(prpVeri, "#,##0.00")
                 End If
             Else
-                ' With tax off, total and svert are empty, so the price line prints alone.
+                ' With tax off, desglose and totalPagar are empty, so the price line prints alone.
                 prpUnit = Math.Round(CDbl(ItemsGrid.Item(2, linea).Value), dectot)
 
                 prP = txtprex.Text & " " & Mone & " " & Format(prpUnit, "#,##0.00")
 
-                total = ""
-                svert = ""
+                desglose = ""
+                totalPagar = ""
             End If
 
             If chkdatos.CheckState = CheckState.Checked Then
@@ -154,22 +154,22 @@ Partial Public Class etiquet
                     ' A value that is not numeric or is shorter than 13 characters falls back to
                     ' Code128 rather than EAN-13.
                     If Not IsNumeric(ItemsGrid.Item(0, linea).Value) OrElse CStr(ItemsGrid.Item(0, linea).Value).Length < 13 Then
-                        Dim csysten As New Code128_CharacterSetB
+                        Dim code128 As New Code128_CharacterSetB
 
-                        ev.Graphics.DrawImage(csysten.Generate(ItemsGrid.Item(0, linea).Value, True), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
+                        ev.Graphics.DrawImage(code128.Generate(ItemsGrid.Item(0, linea).Value, True), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
 
                         verticalOffset += sizecodeH - 10
                     Else
-                        Dim c39 As New EAN13()
-                        ev.Graphics.DrawImage(c39.Generate(ItemsGrid.Item(0, linea).Value), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
+                        Dim ean13 As New EAN13()
+                        ev.Graphics.DrawImage(ean13.Generate(ItemsGrid.Item(0, linea).Value), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
                         verticalOffset += sizecodeH - 2
                     End If
 
                 Else
                     ' Any other selection is reset to Code128 and printed as Code128.
                     ComboBox1.Text = "Code128"
-                    Dim csysten As New Code128_CharacterSetB
-                    ev.Graphics.DrawImage(csysten.Generate(ItemsGrid.Item(0, linea).Value, True), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
+                    Dim code128 As New Code128_CharacterSetB
+                    ev.Graphics.DrawImage(code128.Generate(ItemsGrid.Item(0, linea).Value, True), leftPos + addW, topPos + (verticalOffset + 5), sizecodeW, sizecodeH)
                     verticalOffset += sizecodeH - 10
                 End If
 
@@ -251,9 +251,9 @@ Partial Public Class etiquet
 
                     lineStyle = System.Drawing.FontStyle.Bold
 
-                    dt = total
-                    vt = svert
-                    ca4 = 1
+                    dt = desglose
+                    vt = totalPagar
+                    lineaPrecio = 1
                 End If
 
                 newFont = New System.Drawing.Font("Arial", Line1FontSizeUpDown.Value, lineStyle)
@@ -267,9 +267,9 @@ Partial Public Class etiquet
                        cFormat)
                 verticalOffset += newFont.GetHeight(ev.Graphics)
 
-                ' ca4 marks which line showed the price, so the tax and total lines print only
-                ' under that line and in its font. dt and vt stay empty for any other choice.
-                If (ca4 = 1) Then
+                ' lineaPrecio marks which line showed the price, so the tax and total lines print
+                ' only under that line and in its font. dt and vt stay empty for any other choice.
+                If (lineaPrecio = 1) Then
                     If (dt.Length > 0) Then
                         Dim rect2 As New System.Drawing.Rectangle(leftPos, _
                         topPos + verticalOffset, _labelWidth - 10, _
@@ -327,9 +327,9 @@ Partial Public Class etiquet
 
                     lineStyle = System.Drawing.FontStyle.Bold
 
-                    dt = total
-                    vt = svert
-                    ca4 = 2
+                    dt = desglose
+                    vt = totalPagar
+                    lineaPrecio = 2
                 End If
 
                 newFont = New System.Drawing.Font("Arial", Line2FontSizeUpDown.Value, lineStyle)
@@ -343,7 +343,7 @@ Partial Public Class etiquet
                        cFormat)
                 verticalOffset += newFont.GetHeight(ev.Graphics)
 
-                If (ca4 = 2) Then
+                If (lineaPrecio = 2) Then
                     If (dt.Length > 0) Then
                         Dim rect2 As New System.Drawing.Rectangle(leftPos, _
                         topPos + verticalOffset, _labelWidth - 10, _
@@ -401,9 +401,9 @@ Partial Public Class etiquet
 
                     lineStyle = System.Drawing.FontStyle.Bold
 
-                    dt = total
-                    vt = svert
-                    ca4 = 3
+                    dt = desglose
+                    vt = totalPagar
+                    lineaPrecio = 3
                 End If
 
                 newFont = New System.Drawing.Font("Arial", Line3FontSizeUpDown.Value, lineStyle)
@@ -417,7 +417,7 @@ Partial Public Class etiquet
                        cFormat)
                 verticalOffset += newFont.GetHeight(ev.Graphics)
 
-                If (ca4 = 3) Then
+                If (lineaPrecio = 3) Then
                     If (dt.Length > 0) Then
                         Dim rect2 As New System.Drawing.Rectangle(leftPos, _
                         topPos + verticalOffset, _labelWidth - 10, _
@@ -574,18 +574,18 @@ Partial Public Class etiquet
     ''' Lists only the names of .prc files directly in the folder. Any error is swallowed, leaving
     ''' the list empty or partial.
     ''' </summary>
-    Sub mostrarFiles(ByVal dataChet As String)
+    Sub mostrarFiles(ByVal carpeta As String)
         ListBox1.Items.Clear()
         Try
-            If My.Computer.FileSystem.DirectoryExists(dataChet) = False Then
-                My.Computer.FileSystem.CreateDirectory(dataChet)
+            If My.Computer.FileSystem.DirectoryExists(carpeta) = False Then
+                My.Computer.FileSystem.CreateDirectory(carpeta)
             End If
 
-            Dim Miarchivu As System.IO.FileInfo
+            Dim archivo As System.IO.FileInfo
 
-            For Each sFileName As String In My.Computer.FileSystem.GetFiles(dataChet, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.prc")
-                Miarchivu = New System.IO.FileInfo(sFileName)
-                ListBox1.Items.Add(Miarchivu.Name)
+            For Each sFileName As String In My.Computer.FileSystem.GetFiles(carpeta, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.prc")
+                archivo = New System.IO.FileInfo(sFileName)
+                ListBox1.Items.Add(archivo.Name)
             Next
 
         Catch ex As Exception

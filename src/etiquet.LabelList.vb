@@ -316,12 +316,12 @@ End Sub
     End Sub
 
 
-    Private Sub LEtiquetasGuarda(ByVal Whoruta As String)
+    Private Sub LEtiquetasGuarda(ByVal ruta As String)
         '' Try Guardar Archivos 
         Try
             ' File number 1 is also used by EtiquetasOpen, so a save and a load must never be open
             ' at the same time. OpenMode.Output replaces any existing file.
-            FileSystem.FileOpen(1, Whoruta, OpenMode.Output)
+            FileSystem.FileOpen(1, ruta, OpenMode.Output)
             For n As Integer = 0 To ItemsGrid.Rows.Count - 1
                 ' One line per row, with the seven columns joined by tabs. A tab typed into any
                 ' field would shift the columns when the file is read back.
@@ -336,14 +336,14 @@ End Sub
         End Try
     End Sub
 
-    Private Function EtiquetasOpen(ByVal Whoruta As String) As Boolean
+    Private Function EtiquetasOpen(ByVal ruta As String) As Boolean
         Dim builder As New StringBuilder
         Dim matriz() As String
         Try
             ' The grid is cleared before the file is read, so a file that fails part way leaves
             ' only the rows read up to that point.
             ItemsGrid.Rows.Clear()
-            FileSystem.FileOpen(1, Whoruta, OpenMode.Input)
+            FileSystem.FileOpen(1, ruta, OpenMode.Input)
             'añadir 6toa "columna" simulada que sera IVA
             While Not EOF(1)
                 ReDim matriz(5)

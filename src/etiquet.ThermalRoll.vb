@@ -23,7 +23,7 @@ Partial Public Class etiquet
         centerFormat.Alignment = StringAlignment.Center
         format1.Alignment = StringAlignment.Near
         Dim Estilo As FontStyle
-        Dim Lineimp As Short
+        Dim lineaPrecio As Short
         ' Assigned to an Integer, so the result is rounded. A width of 100 gives 58. Every label
         ' on the page starts at this x, and yy keeps growing, so labels stack down the page.
         xx = 103.935 - (_labelWidth / 2.2)
@@ -169,7 +169,7 @@ Partial Public Class etiquet
 
                                 ' Records which line holds the price, so the total can be printed
                                 ' just below it in the same font.
-                                Lineimp = 1
+                                lineaPrecio = 1
                             End If
                         End If
                     End If
@@ -182,7 +182,7 @@ Partial Public Class etiquet
 
                 ' The total line appears only after the price line, and only when VAT is on,
                 ' because ImpUni is empty otherwise.
-                If Lineimp = 1 Then
+                If lineaPrecio = 1 Then
                     If stlinea1.Length > 0 Then
                         Dim forma1 As New Rectangle(xx, yy, _labelWidth - 10, CInt(ftr.GetHeight(ev.Graphics)))
                         ev.Graphics.DrawString(stlinea1, ftr, Brushes.Black, forma1, centerFormat)
@@ -214,7 +214,7 @@ Partial Public Class etiquet
                                 cad.Append(PreUni)
                                 Estilo = FontStyle.Bold
                                 stlinea2 = ImpUni
-                                Lineimp = 2
+                                lineaPrecio = 2
                             End If
                         End If
                     End If
@@ -225,7 +225,7 @@ Partial Public Class etiquet
 
                 yy += CSng(ftr.GetHeight(ev.Graphics))
 
-                If Lineimp = 2 Then
+                If lineaPrecio = 2 Then
                     If stlinea2.Length > 0 Then
                         Dim forma1 As New Rectangle(xx, yy, _labelWidth - 10, CInt(ftr.GetHeight(ev.Graphics)))
                         ev.Graphics.DrawString(stlinea2, ftr, Brushes.Black, forma1, centerFormat)
@@ -257,7 +257,7 @@ Partial Public Class etiquet
                                 cad.Append(PreUni)
                                 Estilo = FontStyle.Bold
                                 stlinea3 = ImpUni
-                                Lineimp = 3
+                                lineaPrecio = 3
                             End If
                         End If
                     End If
@@ -268,7 +268,7 @@ Partial Public Class etiquet
 
                 yy += CSng(ftr.GetHeight(ev.Graphics))
 
-                If Lineimp = 3 Then
+                If lineaPrecio = 3 Then
                     If stlinea3.Length > 0 Then
                         Dim forma1 As New Rectangle(xx, yy, _labelWidth - 10, CInt(ftr.GetHeight(ev.Graphics)))
                         ev.Graphics.DrawString(stlinea3, ftr, Brushes.Black, forma1, centerFormat)

@@ -50,12 +50,12 @@ Partial Public Class etiquet
     Private Sub PrintCartaIPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         Dim offsetY As Integer
         Dim fs As FontStyle
-        Dim valLINEA1 As Short
+        Dim lineaPrecio As Short
         Dim X As Integer = 20
         Dim Y As Integer = 40
         Dim rect As System.Drawing.Rectangle
 
-        Dim Arial_9 As New Font("Arial", 8, FontStyle.Regular)
+        Dim arialFont As New Font("Arial", 8, FontStyle.Regular)
         Dim rightFormat As New StringFormat
         Dim centerFormat As New StringFormat(StringFormatFlags.NoClip)
         Dim leftFormat As New StringFormat(StringFormatFlags.NoClip)
@@ -131,12 +131,12 @@ Partial Public Class etiquet
             End If
             'datos---------------------------------------------------------------------------------------------------------------
             If chkdatos.CheckState = CheckState.Checked Then
-                Arial_9 = New Font("Arial", 4, FontStyle.Regular)
+                arialFont = New Font("Arial", 4, FontStyle.Regular)
                 ' Each block is drawn one font height below the previous one; offsetY holds the
                 ' running position inside the label.
-                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, Arial_9, Brushes.Black, rect, centerFormat)
-                offsetY += Arial_9.GetHeight(ev.Graphics)
+                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, arialFont, Brushes.Black, rect, centerFormat)
+                offsetY += arialFont.GetHeight(ev.Graphics)
             End If
             '--------------------------------------------------------------------------------------------------------------------
             'barras--------------------------------------------------------------------------------------------------------------
@@ -206,26 +206,26 @@ Partial Public Class etiquet
                     fs = FontStyle.Bold
                     txt1 = txtDesglose
                     txt2 = txtTotal
-                    ' valLINEA1 records which line holds the price. The tax breakdown and total
+                    ' lineaPrecio records which line holds the price. The tax breakdown and total
                     ' are drawn only under that line, in its font.
-                    valLINEA1 = 1
+                    lineaPrecio = 1
                 End If
-                Arial_9 = New Font("Arial", CSng(Line1FontSizeUpDown.Value), fs)
-                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                ev.Graphics.DrawString(instexto.ToString, Arial_9, Brushes.Black, rect, centerFormat)
-                offsetY += Arial_9.GetHeight(ev.Graphics)
+                arialFont = New Font("Arial", CSng(Line1FontSizeUpDown.Value), fs)
+                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                ev.Graphics.DrawString(instexto.ToString, arialFont, Brushes.Black, rect, centerFormat)
+                offsetY += arialFont.GetHeight(ev.Graphics)
 
-                If valLINEA1 = 1 Then
+                If lineaPrecio = 1 Then
                     If txt1.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt1, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt1, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
 
                     If txt2.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt2, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt2, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
                 End If
             End If
@@ -253,24 +253,24 @@ Partial Public Class etiquet
                     fs = FontStyle.Bold
                     txt1 = txtDesglose
                     txt2 = txtTotal
-                    valLINEA1 = 2
+                    lineaPrecio = 2
                 End If
-                Arial_9 = New Font("Arial", CSng(Line2FontSizeUpDown.Value), fs)
-                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                ev.Graphics.DrawString(instexto.ToString, Arial_9, Brushes.Black, rect, centerFormat)
-                offsetY += Arial_9.GetHeight(ev.Graphics)
+                arialFont = New Font("Arial", CSng(Line2FontSizeUpDown.Value), fs)
+                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                ev.Graphics.DrawString(instexto.ToString, arialFont, Brushes.Black, rect, centerFormat)
+                offsetY += arialFont.GetHeight(ev.Graphics)
 
-                If valLINEA1 = 2 Then
+                If lineaPrecio = 2 Then
                     If txt1.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt1, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt1, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
 
                     If txt2.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt2, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt2, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
                 End If
             End If
@@ -299,31 +299,31 @@ Partial Public Class etiquet
                     fs = FontStyle.Bold
                     txt1 = txtDesglose
                     txt2 = txtTotal
-                    valLINEA1 = 3
+                    lineaPrecio = 3
                 End If
-                Arial_9 = New Font("Arial", CSng(Line3FontSizeUpDown.Value), fs)
-                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                ev.Graphics.DrawString(instexto.ToString, Arial_9, Brushes.Black, rect, centerFormat)
-                offsetY += Arial_9.GetHeight(ev.Graphics)
+                arialFont = New Font("Arial", CSng(Line3FontSizeUpDown.Value), fs)
+                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                ev.Graphics.DrawString(instexto.ToString, arialFont, Brushes.Black, rect, centerFormat)
+                offsetY += arialFont.GetHeight(ev.Graphics)
 
-                If valLINEA1 = 3 Then
+                If lineaPrecio = 3 Then
                     If txt1.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt1, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt1, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
 
                     If txt2.Length > 0 Then
-                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(txt2, Arial_9, Brushes.Black, rect, centerFormat)
-                        offsetY += Arial_9.GetHeight(ev.Graphics)
+                        rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                        ev.Graphics.DrawString(txt2, arialFont, Brushes.Black, rect, centerFormat)
+                        offsetY += arialFont.GetHeight(ev.Graphics)
                     End If
                 End If
             End If
             '---------------------------------------------------------------------------------------------------------------
             'fecha---------------------------------------------------------------------------------------------------------------
             If chkfecha.CheckState = CheckState.Checked Then
-                Arial_9 = New Font("Arial", 5, FontStyle.Regular)
+                arialFont = New Font("Arial", 5, FontStyle.Regular)
                 Dim fechastring As String
                 ' The column 5 date is used when present, otherwise today's date in the current
                 ' culture's short format.
@@ -342,9 +342,9 @@ Partial Public Class etiquet
                     instexto.Append("Fecha: " & Strings.Left(fechastring, 12))
                 End If
 
-                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, Arial_9.GetHeight(ev.Graphics))
-                ev.Graphics.DrawString(instexto.ToString, Arial_9, Brushes.Black, rect, centerFormat)
-                offsetY += Arial_9.GetHeight(ev.Graphics)
+                rect = New System.Drawing.Rectangle(X, Y + offsetY, _labelWidth - 10, arialFont.GetHeight(ev.Graphics))
+                ev.Graphics.DrawString(instexto.ToString, arialFont, Brushes.Black, rect, centerFormat)
+                offsetY += arialFont.GetHeight(ev.Graphics)
 
             End If
             ' Cleared here so the cut guides below and the next label start from the top of the
