@@ -20,7 +20,7 @@ Public Class Main
         End If
     End Sub
     Private Sub Main_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "Sistemas DordaBex - Etiquetas 1.0.0 - 24NV15 (" + NombreEmpresa.ToString + ")"
+        Me.Text = SoftName + " " + localVert + " (" + NombreEmpresa.ToString + ")"
 
         ' The designer opens inside this window at startup; its menu item shows the same form
         ' again.
@@ -52,7 +52,7 @@ Public Class Main
         End Sub
 
         Private Sub AcercaDelProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDelProductoToolStripMenuItem.Click
-            MsgBox("Versión Gratuita de Etiquetas" + vbCrLf + "Versión: 1.0.0 - 24NV15" + vbCrLf + "Desarrollado por: Sistemas DordaBex, C.A.", MsgBoxStyle.Information, "Sistemas DordaBex, C.A.")
+            MsgBox("Versión Gratuita de Etiquetas" + vbCrLf + "Versión: " + localVert + vbCrLf + "Desarrollado por: Sistemas DordaBex, C.A.", MsgBoxStyle.Information, "Sistemas DordaBex, C.A.")
         End Sub
 
         Private Sub ConfigurarParametrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurarParametrosToolStripMenuItem.Click

@@ -28,7 +28,7 @@ Public Class setup
         If CONF_LOCAL_closed() = True Then
             MsgBox("¡Los cambios se han realizado y Aplicado satisfactoriamente!", MsgBoxStyle.Information, "Configuración Realizada")
             CONF_LOCAL_open()
-            Main.Text = "Sistemas DordaBex - Etiquetas 1.0.0 - 24NV15 (" & NombreEmpresa.ToString & ")"
+            Main.Text = SoftName & " " & localVert & " (" & NombreEmpresa.ToString & ")"
             CountryFormat()
             Me.Close()
         Else
@@ -38,8 +38,8 @@ Public Class setup
     Private Sub setup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label86.BackColor = MyColorDordaBex
         Label30.BackColor = MyColorDordaBex
-        Label3.Text = "Sistemas DordaBex - Etiquetas"
-        Label4.Text = "1.0.0 - 24NV15"
+        Label3.Text = SoftName
+        Label4.Text = localVert
         Label5.Text = " Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.labelsoft.example"
         ' The labels use the tax name as it was loaded. Edits to cmbniva appear here only the next
         ' time the form loads.

@@ -12,7 +12,7 @@ Public NotInheritable Class splash
 
     Private Sub splash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Poner el texto de la ventana en tiempo de ejecución.
-        lblVersion.Text = "Versión: 1.0.0 - 24NV15"
+        lblVersion.Text = "Versión: " & localVert
         lblCopyright.Text = "© 2015 Sistemas DordaBex. Reservados todos los derechos"
     End Sub
 
